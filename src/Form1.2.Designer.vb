@@ -1,0 +1,64 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents voicebox As System.Windows.Forms.TextBox
+    Friend WithEvents readtxtTime As System.Windows.Forms.TextBox
+    Friend WithEvents readTimer As System.Windows.Forms.Timer
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents VoicesComboBox As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents StartToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChoozMenItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuyNowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnlockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents localregval As System.Windows.Forms.TextBox
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtTime As System.Windows.Forms.TextBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents paidBox As System.Windows.Forms.CheckBox
+    Friend WithEvents DskMainMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClrToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HdToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PstToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShwToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents clrslctdMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dsktpTextBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents pawsCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClrmowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClrSlctnmowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HdmowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PstMowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShwMowsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpkAllMowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpkSlctnMowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndMowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents spkalltextMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TxtSlctnMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents rapeteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lodeTimer As System.Windows.Forms.Timer
+    Friend WithEvents txtLode As System.Windows.Forms.TextBox
+    Friend WithEvents cpyMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CpyMowseMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents plybktxtMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WavFileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents SavtxtMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents svdfileRichTextBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents StpMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WAVTOMP3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents fllpathTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CrtMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+End Class
