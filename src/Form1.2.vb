@@ -242,6 +242,14 @@ ender:
     End Sub
 
     ''' <summary>
+    ''' The body of the thread that the repeat branch of voicebox_TextChanged starts. It pauses that
+    ''' thread for a moment and returns.
+    ''' </summary>
+    Sub slepper()
+        Thread.Sleep(500)
+    End Sub
+
+    ''' <summary>
     ''' Renders the clipboard text with the selected voice and rate into small.wav, then opens it
     ''' with the program associated with .wav files.
     ''' </summary>

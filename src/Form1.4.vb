@@ -198,7 +198,7 @@ Partial Public Class Form1
 
         Dim CUkey As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\Run\\", True)
         ' IF IT DOES NOT EXIST, THEN CREATE THE NEW SUBKEY
-        If CUkey Is Nothing Then CUkey = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\Run\\Clip Reader\\")
+        If CUkey Is Nothing Then CUkey = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\Run\\")
         ' The Run value holds the quoted exe path with /normal/regrun appended, so Windows starts
         ' the program with those arguments at logon.
         CUkey.SetValue("Clip Reader", """C:\Program Files\Clip Reader\Clip Reader.exe""/normal/regrun")
@@ -437,7 +437,7 @@ Partial Public Class Form1
         If Me.dsktpTextBox.Visible = True Then
 
             Dim print As New hidprntng
-            print.Show()
+            print.Show(Me)
 
         End If
 
@@ -525,8 +525,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub WebPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebPageToolStripMenuItem.Click
-        Dim wbpg As New xtractit
-        wbpg.Show()
+        xtractit.Show()
     End Sub
 
     Private Sub sclctallMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sclctallMenuItem.Click

@@ -2347,11 +2347,10 @@ Public Class ebookreader
             booklocTextBox.Text = readbootmark.ReadLine.ToString()
             ' Converted to Integer implicitly, so the second line must be a whole number.
             varbkmarkreadin = readbootmark.ReadLine.ToString()
-            ' The number is used as a list index, so it must lie in 0 to 499 or the assignment
-            ' throws; see lodestrtcombo for how indexes map to page texts. Setting it raises
-            ' PgStrtComboBox_TextChanged, so the five-page limit for unpaid copies applies here as
-            ' well.
-            PgStrtComboBox.SelectedIndex = varbkmarkreadin
+            ' Page n stands at list index n - 1 (see lodestrtcombo), so the page must lie in 1 to
+            ' 500 or the assignment throws. Setting it raises PgStrtComboBox_TextChanged, so the
+            ' five-page limit for unpaid copies applies here as well.
+            PgStrtComboBox.SelectedIndex = varbkmarkreadin - 1
             MsgBox("Bookmark loaded. Please" & vbCr _
                       & "select the desired stop page.", , "Clip Reader Message")
             REM waiting for stop page select in the stop page combo box
@@ -2535,15 +2534,15 @@ Public Class ebookreader
     End Sub
 
     ''' <summary>
-    ''' Closes every open form whose ToString contains "ereedr". Form.ToString returns the type name
-    ''' followed by the caption, so the test matches on either.
+    ''' Closes every open form whose ToString contains "ebookreader", the reader's own name.
+    ''' Form.ToString returns the type name followed by the caption, so the test matches on either.
     ''' </summary>
     Private Sub StpreddngMenuItem_Click(sender As Object, e As EventArgs) Handles StpreddngMenuItem.Click
         REM button stop reading code
         REM find the open reader forms and close them
         Dim win1 As Object
         For Each win1 In Application.OpenForms
-            If win1.ToString.Contains("ereedr").ToString = True Then
+            If win1.ToString.Contains("ebookreader").ToString = True Then
                 win1.close()
             End If
         Next win1

@@ -37,7 +37,8 @@ Public Class xtractit
 
     ''' <summary>
     ''' The editor takes the upper half of the form and Web1 the lower half; the 80 px leaves side
-    ''' margins. Clicking Detect starts watching IE windows right away.
+    ''' margins. Clicking Detect starts watching IE windows right away, and readTimer starts reading
+    ''' the clipboard.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -47,6 +48,7 @@ Public Class xtractit
         Web1.Height = Me.Height \ 2
         Web1.Width = Me.Width - 80
         DtctButton.PerformClick()
+        readTimer.Start()
 
         lodevoices()
 
@@ -429,7 +431,7 @@ Public Class xtractit
         Else
 
             Dim betaField As New hidprntng
-            betaField.Show()
+            betaField.Show(Me)
 
         End If
 
@@ -457,6 +459,22 @@ Public Class xtractit
     End Sub
 
     Private printPreviewDialog1 As New PrintPreviewDialog
+
+    ''' <summary>
+    ''' Prints one page per call with Form1's paging rule: the characters that fit inside the
+    ''' margins are cut off the front, and stringToPrint is refilled after the last page.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim charsPrinted As Integer = 0
+        Dim linesPrinted As Integer = 0
+        e.Graphics.MeasureString(stringToPrint, Me.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, charsPrinted, linesPrinted)
+        e.Graphics.DrawString(stringToPrint, Me.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        stringToPrint = stringToPrint.Substring(charsPrinted)
+        e.HasMorePages = (stringToPrint.Length > 0)
+        If e.HasMorePages = False Then
+            stringToPrint = documentContents
+        End If
+    End Sub
     Private Sub PrntPrevwMowsemenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrntPrevwMowsemenu.Click
 
         If dsktpTextBox.Text = "" Then
@@ -597,7 +615,7 @@ Public Class xtractit
             If dsktpTextBox.Visible = True Then
 
                 Dim betaField As New hidprntng
-                betaField.Show()
+                betaField.Show(Me)
 
             End If
 

@@ -1,0 +1,51 @@
+Imports System.IO
+
+''' <summary>
+''' What the tests read back: the working folder that stands in for the install folder, the texts
+''' handed to espeak-ng (helpers/espeak-ng notes them in speech.log) and the files opened with the
+''' media player (helpers/xdg-open notes them in opened.log).
+''' </summary>
+Public Module Support
+    Public ReadOnly Install As String = Path.Combine(Environment.CurrentDirectory, "C:/Program Files/Clip Reader")
+    Public ReadOnly Files As String = Path.Combine(Install, "Files")
+    Public ReadOnly Bookmarks As String = Path.Combine(Install, "Bookmarks")
+
+    ''' <summary>Each text spoken so far, with espeak-ng's options before a tab.</summary>
+    Public Function Speech() As String()
+        If Not File.Exists("speech.log") Then Return New String() {}
+        Return File.ReadAllLines("speech.log")
+    End Function
+
+    Public Function SpokenCount(text As String) As Integer
+        Return Speech().Count(Function(line) line.EndsWith(vbTab & text))
+    End Function
+
+    Public Function Opened() As String()
+        If Not File.Exists("opened.log") Then Return New String() {}
+        Return File.ReadAllLines("opened.log")
+    End Function
+
+    ''' <summary>Waits until the text has been spoken the given number of times in all.</summary>
+    Public Sub WaitSpoken(text As String, Optional times As Integer = 1, Optional seconds As Integer = 20)
+        Ui.WaitFor(Function() SpokenCount(text) >= times, seconds)
+    End Sub
+
+    ''' <summary>A WAV file's format and the seconds of sound it holds.</summary>
+    Public Function WavSeconds(wav As String, Optional ByRef channels As Integer = 0, Optional ByRef rate As Integer = 0, Optional ByRef bits As Integer = 0) As Double
+        Dim bytes() As Byte = File.ReadAllBytes(wav)
+        Assert.Equal("RIFF", Text.Encoding.ASCII.GetString(bytes, 0, 4))
+        Assert.Equal("WAVEfmt ", Text.Encoding.ASCII.GetString(bytes, 8, 8))
+        channels = BitConverter.ToInt16(bytes, 22)
+        rate = BitConverter.ToInt32(bytes, 24)
+        bits = BitConverter.ToInt16(bytes, 34)
+        Assert.Equal("data", Text.Encoding.ASCII.GetString(bytes, 36, 4))
+        Dim size As Integer = BitConverter.ToInt32(bytes, 40)
+        Assert.Equal(bytes.Length - 44, size)
+        Return size / (rate * channels * bits / 8)
+    End Function
+
+    ''' <summary>A path in the working folder for a file a test writes.</summary>
+    Public Function NewFile(folder As String, extension As String) As String
+        Return Path.Combine(folder, Guid.NewGuid().ToString("N").Substring(0, 8) & extension)
+    End Function
+End Module
