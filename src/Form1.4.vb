@@ -238,6 +238,7 @@ Partial Public Class Form1
             While Not sr.EndOfStream
                 Me.chkappntmntsListBox.Items.Add(sr.ReadLine())
             End While
+            sr.Close()
 
             Dim datensent As String
 

@@ -30,6 +30,8 @@ def any_login(server, session, envelope, mechanism, auth_data):
 
 context = ssl.create_default_context(ssl.Purpose.CLIENT_AUTH)
 context.load_cert_chain(certificate, key)
+# Mono's TLS client offers only signature algorithms that OpenSSL's default security level refuses.
+context.set_ciphers("DEFAULT:@SECLEVEL=0")
 os.makedirs(folder, exist_ok=True)
 Controller(SaveMessages(), hostname="127.0.0.1", port=587, tls_context=context,
            require_starttls=True, authenticator=any_login).start()
