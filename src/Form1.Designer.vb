@@ -443,7 +443,6 @@ Partial Class Form1
         Me.pawsebookToolStripMenuItem.Name = "pawsebookToolStripMenuItem"
         Me.pawsebookToolStripMenuItem.Size = New System.Drawing.Size(151, 22)
         Me.pawsebookToolStripMenuItem.Text = "Pause"
-        Me.pawsebookToolStripMenuItem.Visible = False
         '
         'WbpgImprtMenuItem
         '

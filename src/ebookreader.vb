@@ -2541,7 +2541,8 @@ Public Class ebookreader
         REM button stop reading code
         REM find the open reader forms and close them
         Dim win1 As Object
-        For Each win1 In Application.OpenForms
+        ' A copy is walked, since closing a form takes it out of OpenForms.
+        For Each win1 In Application.OpenForms.Cast(Of Form)().ToArray()
             If win1.ToString.Contains("ebookreader").ToString = True Then
                 win1.close()
             End If

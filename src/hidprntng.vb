@@ -20,6 +20,8 @@ Public Class hidprntng
             dialog.Document = desktop.PrintDocument1
         End If
         If dialog.ShowDialog() = DialogResult.OK Then
+            ' Under Mono a print preview leaves its own controller on the document.
+            dialog.Document.PrintController = New Drawing.Printing.StandardPrintController
             dialog.Document.Print()
         End If
         Me.Close()

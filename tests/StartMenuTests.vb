@@ -6,7 +6,7 @@ Public Class StartMenuTests
 
     <Fact>
     Public Sub Choose_voice_and_speed_are_used_by_the_speed_test()
-        Dim voice As String = Ui.Act(Sub() f.ChoozMenItem.PerformClick()).FirstOrDefault()
+        Ui.Act(Sub() f.ChoozMenItem.PerformClick())
         Assert.True(Ui.Get(Function() f.ContextMenuStrip1.Visible))
         Ui.Act(Sub()
                    f.ContextMenuStrip1.Close()
