@@ -107,6 +107,7 @@ Partial Public Class Form1
                 psswrdTextBox.Text = objReader.ReadLine
 
             Loop
+            objReader.Close()
             Application.DoEvents()
         End If
 

@@ -46,4 +46,27 @@ Public Class StartTests
             Ui.Act(Sub() again.Dispose())
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_signed_in_user_other_than_the_registered_one_gets_the_blank_form_and_an_unpaid_copy()
+        Dim f As Clip_Reader.Form1 = Ui.Form1
+        Dim logon As String = "SOFTWARE\\Microsoft\\Windows\\CurrentVersion\\Authentication\\LogonUI"
+        Ui.Act(Sub()
+                   Dim key As RegistryKey = Registry.LocalMachine.CreateSubKey(logon)
+                   key.SetValue("LastLoggedOnDisplayName", "Other User")
+                   key.Close()
+                   f.localregval.Text = "AnnLee.txt"
+                   f.getadminname()
+               End Sub)
+        Try
+            Assert.NotNull(Ui.Open(Of Clip_Reader.blank)())
+            Assert.Equal(CheckState.Unchecked, Ui.Get(Function() f.paidBox.CheckState))
+        Finally
+            Ui.Act(Sub()
+                       Registry.LocalMachine.DeleteSubKeyTree(logon)
+                       f.localregval.Text = ""
+                       Application.OpenForms.OfType(Of Clip_Reader.blank)().Single().Close()
+                   End Sub)
+        End Try
+    End Sub
 End Class
