@@ -83,4 +83,4 @@ export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then
   exec mono "Clip Reader.exe"
 fi
-exec xvfb-run -a -s "-screen 0 1280x1024x24" mono "Clip Reader.exe"
+exec xvfb-run -a -s "-screen 0 1920x1200x24" mono "Clip Reader.exe"

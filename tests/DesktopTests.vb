@@ -93,7 +93,6 @@ Public Class DesktopTests
         Ui.Act(Sub() f.rapeteToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 1, 10)
         Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() f.rapeteToolStripMenuItem.PerformClick()))
-        Dim before As Integer = Speech().Length
         Ui.Act(Sub() Clipboard.SetText("Say it again"))
         ' The program reads again and again without pumping its window, so only files are watched
         ' until the box is closed.
@@ -157,8 +156,7 @@ Public Class DesktopTests
 
     <Fact>
     Public Sub Print_prints_the_desktop_text_to_the_printer_and_cancel_prints_nothing()
-        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("PDF_HOME"), "PDF")
-        Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+        Dim before As Integer = Pdfs().Length
         Ui.Act(Sub()
                    f.ShwToolStripMenuItem.PerformClick()
                    f.dsktpTextBox.Text = "Cancelled words"
@@ -168,12 +166,7 @@ Public Class DesktopTests
                    f.dsktpTextBox.Text = "Printed desktop words"
                    f.prntmowseMenuItem.PerformClick()
                End Sub, "OK")
-        Ui.WaitFor(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs).Length > before, 60)
-        Threading.Thread.Sleep(2000)
-        Dim pdf As String = Directory.GetFiles(pdfs).OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
-        Dim text As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Assert.Contains("Printed desktop words", text.StandardOutput.ReadToEnd())
-        Assert.Equal(before + 1, Directory.GetFiles(pdfs).Length)
+        Assert.Contains("Printed desktop words", NextPrinted(before))
         Assert.Empty(Application.OpenForms.OfType(Of Clip_Reader.hidprntng)())
     End Sub
 

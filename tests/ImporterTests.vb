@@ -118,8 +118,7 @@ Public Class ImporterTests
 
     <Fact>
     Public Sub Editor_print_prints_the_importer_text_and_print_preview_is_not_empty()
-        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("PDF_HOME"), "PDF")
-        Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+        Dim before As Integer = Pdfs().Length
         Dim pages As Integer = 0
         Dim count As Drawing.Printing.PrintPageEventHandler = Sub(sender, e) pages += 1
         Assert.Contains(Ui.Act(Sub()
@@ -130,11 +129,7 @@ Public Class ImporterTests
                                End Sub), Function(m) m.StartsWith("Print preview"))
         Assert.Equal(1, pages)
         Ui.Act(Sub() importer.prntMenuItem.PerformClick(), "OK")
-        Ui.WaitFor(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs).Length > before, 60)
-        Threading.Thread.Sleep(2000)
-        Dim pdf As String = Directory.GetFiles(pdfs).OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
-        Dim text As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Assert.Contains("Printed importer words", text.StandardOutput.ReadToEnd())
+        Assert.Contains("Printed importer words", NextPrinted(before))
     End Sub
 
     <Fact>

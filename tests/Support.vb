@@ -44,6 +44,24 @@ Public Module Support
         Return size / (rate * channels * bits / 8)
     End Function
 
+    ''' <summary>The PDF files the CUPS PDF printer has written (in the real home's PDF folder).</summary>
+    Public Function Pdfs() As String()
+        Dim folder As String = Path.Combine(Environment.GetEnvironmentVariable("PDF_HOME"), "PDF")
+        Return If(Directory.Exists(folder), Directory.GetFiles(folder), New String() {})
+    End Function
+
+    ''' <summary>Waits for the one PDF more than there were and returns its text.</summary>
+    Public Function NextPrinted(before As Integer) As String
+        Ui.WaitFor(Function() Pdfs().Length > before, 60)
+        Threading.Thread.Sleep(2000)
+        Assert.Equal(before + 1, Pdfs().Length)
+        Dim pdf As String = Pdfs().OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
+        Dim text As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim printed As String = text.StandardOutput.ReadToEnd()
+        text.WaitForExit()
+        Return printed
+    End Function
+
     ''' <summary>A path in the working folder for a file a test writes.</summary>
     Public Function NewFile(folder As String, extension As String) As String
         Return Path.Combine(folder, Guid.NewGuid().ToString("N").Substring(0, 8) & extension)
