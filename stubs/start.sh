@@ -10,9 +10,9 @@ root=$(cd "$(dirname "$0")/.." && pwd)
 work="$root/run"
 bin="$root/src/bin/Debug/net48"
 
-packages="mono-complete xvfb xauth x11-utils espeak-ng alsa-utils lame cups printer-driver-cups-pdf python3-aiosmtpd openssl gcc"
-missing=$(dpkg-query -W -f='${Status} ${Package}\n' $packages 2>/dev/null | grep -c '^install ok installed' || true)
-if [ "$missing" -ne "$(wc -w <<<"$packages")" ]; then
+packages="mono-complete procps xvfb xauth x11-utils espeak-ng alsa-utils lame cups printer-driver-cups-pdf python3-aiosmtpd openssl gcc"
+installed=$(dpkg-query -W -f='${Status} ${Package}\n' $packages 2>/dev/null | grep -c '^install ok installed' || true)
+if [ "$installed" -ne "$(wc -w <<<"$packages")" ]; then
   apt-get update
   DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends $packages
 fi

@@ -9,7 +9,7 @@ cd "$root"
 bash stubs/start.sh layout || exit 1
 command -v pdftotext >/dev/null || { apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends poppler-utils; } || exit 1
 dotnet build tests/ClipReader.Tests.vbproj || exit 1
-cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* run/
+cp "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/* run/
 cp -a tests/bin/Debug/net48/. run/
 rm -rf run/home run/speech.log run/opened.log
 mkdir -p run/home
