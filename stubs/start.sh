@@ -70,9 +70,9 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/587) 2>/dev/null; then
     openssl req -x509 -newkey ec -pkeyopt ec_paramgen_curve:prime256v1 -nodes -days 3650 \
       -keyout "$work/smtp/key.pem" -out "$work/smtp/cert.pem" -subj /CN=localhost \
       -addext subjectAltName=DNS:localhost,IP:127.0.0.1 2>/dev/null
-    mkdir -p /usr/share/.mono/new-certs/Trust
-    cp "$work/smtp/cert.pem" "/usr/share/.mono/new-certs/Trust/$(openssl x509 -hash -noout -in "$work/smtp/cert.pem").0"
   fi
+  mkdir -p /usr/share/.mono/new-certs/Trust
+  cp "$work/smtp/cert.pem" "/usr/share/.mono/new-certs/Trust/$(openssl x509 -hash -noout -in "$work/smtp/cert.pem").0"
   /usr/bin/python3 "$root/stubs/smtp/smtp.py" "$work/mail" "$work/smtp/cert.pem" "$work/smtp/key.pem" >"$work/smtp/log" 2>&1 &
   for try in 1 2 3 4 5 6 7 8 9 10; do (exec 3<>/dev/tcp/127.0.0.1/587) 2>/dev/null && break; sleep 1; done
 fi

@@ -100,9 +100,7 @@ Public Class DesktopTests
         Do Until SpokenCount("Say it again") >= 3 OrElse DateTime.Now > deadline
             Threading.Thread.Sleep(100)
         Loop
-        For Each box As Process In Process.GetProcessesByName("Repeater")
-            box.Kill()
-        Next
+        CloseRepeatBox()
         Assert.True(SpokenCount("Say it again") >= 3)
         Threading.Thread.Sleep(2000)
         Dim after As Integer = SpokenCount("Say it again")
@@ -116,6 +114,7 @@ Public Class DesktopTests
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 1, 10)
         Ui.Act(Sub() f.HdToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 0, 10)
+        CloseRepeatBox()
     End Sub
 
     <Fact>

@@ -158,9 +158,7 @@ Public Class ImporterTests
         Ui.Act(Sub() importer.rapeteToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 1, 10)
         Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() importer.rapeteToolStripMenuItem.PerformClick()))
-        For Each box As Process In Process.GetProcessesByName("Repeater")
-            box.Kill()
-        Next
+        CloseRepeatBox()
     End Sub
 
     <Fact>

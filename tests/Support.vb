@@ -62,6 +62,25 @@ Public Module Support
         Return printed
     End Function
 
+    ''' <summary>
+    ''' Closes the repeat box if it is open and waits until Repeater.exe has ended too, since Mono's
+    ''' ProcessName throws for a process that ends while the program walks the process list.
+    ''' </summary>
+    Public Sub CloseRepeatBox()
+        For Each box As Process In Process.GetProcessesByName("Repeater")
+            box.Kill()
+        Next
+        Ui.WaitFor(Function() Directory.GetDirectories("/proc").Any(Function(p) Repeating(p)) = False, 10)
+    End Sub
+
+    Private Function Repeating(process As String) As Boolean
+        Try
+            Return File.ReadAllText(Path.Combine(process, "cmdline")).Contains("Repeater")
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
     ''' <summary>A path in the working folder for a file a test writes.</summary>
     Public Function NewFile(folder As String, extension As String) As String
         Return Path.Combine(folder, Guid.NewGuid().ToString("N").Substring(0, 8) & extension)
