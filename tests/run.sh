@@ -6,6 +6,7 @@
 set -uo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
 cd "$root"
+rm -f run/tests.log
 bash stubs/start.sh layout || exit 1
 command -v pdftotext >/dev/null || { apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y --no-install-recommends poppler-utils; } || exit 1
 dotnet build tests/ClipReader.Tests.vbproj || exit 1
