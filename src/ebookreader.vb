@@ -2287,9 +2287,9 @@ Public Class ebookreader
             Dim lenpg As Integer
             Dim takepges As String
             strlen = Len(strfname.ToString())
-            ' InStrRev returns 0 when the path has no backslash, and then the whole path is used
-            ' as the name.
-            slshPos = InStrRev(strfname, "\") 'Find position of last slash
+            ' InStrRev returns 0 when the path has no backslash or slash, and then the whole path
+            ' is used as the name.
+            slshPos = Math.Max(InStrRev(strfname, "\"), InStrRev(strfname, "/")) 'Find position of last slash
             slshPos = strlen - slshPos
             take = Microsoft.VisualBasic.Strings.Right(strfname, slshPos)
             lenpg = Len(take)

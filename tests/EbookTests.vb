@@ -103,21 +103,26 @@ Public Class EbookTests
 
     <Fact>
     Public Sub A_bookmark_saved_at_stop_page_3_loads_with_start_page_3()
-        ' The book's path as Windows gives it.
-        Dim windowsBook As String = "C:\Program Files\Clip Reader\Files\" & Path.GetFileName(book)
+        ' The book as a user picks it: Browse, with the file dialog's path.
+        Ui.Act(Sub() reader.brwsButton.PerformClick(), Path.GetFileName(book))
+        Dim picked As String = Ui.Get(Function() reader.booklocTextBox.Text)
         Dim shown As List(Of String) = Ui.Act(Sub()
-                                                  reader.booklocTextBox.Text = windowsBook
                                                   reader.PgeStpComboBox.SelectedIndex = 2
                                                   reader.BkmrkMenuItem.PerformClick()
                                               End Sub)
         Dim name As String = Path.GetFileNameWithoutExtension(book)
         Assert.Equal({": Bookmark saved for: " & name}, shown.Select(Function(m) m.Substring(m.IndexOf(":"))))
         Dim log As String = Path.Combine(Bookmarks, name & ".log")
-        Assert.Equal({windowsBook, "3"}, File.ReadAllLines(log))
-        Ui.Act(Sub() reader.booklocTextBox.Text = "")
+        Assert.Equal({picked, "3"}, File.ReadAllLines(log))
+        Ui.Act(Sub()
+                   reader.booklocTextBox.Text = ""
+                   reader.bookTextBox.Text = ""
+               End Sub)
         Ui.Act(Sub() reader.LodeBkmrkMenuItem.PerformClick(), log)
         Assert.Equal("3", Ui.Get(Function() reader.PgStrtComboBox.Text))
-        Assert.Equal(windowsBook, Ui.Get(Function() reader.booklocTextBox.Text))
+        Assert.Equal(picked, Ui.Get(Function() reader.booklocTextBox.Text))
+        Ui.Act(Sub() reader.lodeButton.PerformClick())
+        Assert.StartsWith("Intro", Ui.Get(Function() reader.bookTextBox.Text))
     End Sub
 
     <Fact>
