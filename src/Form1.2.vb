@@ -145,12 +145,11 @@ Partial Public Class Form1
                 Exit Sub
 
             End If
-            ' From here on, any runtime error jumps to ender and is cleared without a message.
+            ' From here on, any runtime error jumps to ender, which shows it and clears it.
             On Error GoTo ender
             If VoicesComboBox.SelectedIndex = -1 Then
-                ' Index 2 as the default needs at least three listed voices. With fewer, the
-                ' assignment raises an error and control goes to ender.
-                VoicesComboBox.SelectedIndex = 2
+                ' Index 2 is the default, or the last voice when fewer than three are listed.
+                VoicesComboBox.SelectedIndex = Math.Min(2, VoicesComboBox.Items.Count - 1)
             End If
 
             Dim voice As SpVoice
@@ -187,7 +186,7 @@ Partial Public Class Form1
                         Call mciSendString("set capture bitspersample 16", CLng(0), 0, 0)
                         Call mciSendString("set capture samplespersec 22050", CLng(0), 0, 0)
                         Call mciSendString("set capture channels " & _
-                        32, CLng(0), 0, 0)
+                        2, CLng(0), 0, 0)
                         Call mciSendString("record capture", "", 0, 0)
                     End If
                     ' Without the async flag Speak blocks until speech ends, so the capture is
@@ -235,6 +234,7 @@ Partial Public Class Form1
 
 
 ender:
+            MsgBox(Err.Description.ToString)
             Err.Clear()
         Else
             Exit Sub
@@ -256,9 +256,9 @@ ender:
     Public Sub shrtwavmakr()
 
         If VoicesComboBox.SelectedIndex = -1 Then
-            ' Fills the voice list so that a default entry can be selected.
-            lodevoices()
-            VoicesComboBox.SelectedIndex = 2
+            ' Fills an empty voice list so that a default entry can be selected.
+            If VoicesComboBox.Items.Count = 0 Then lodevoices()
+            VoicesComboBox.SelectedIndex = Math.Min(2, VoicesComboBox.Items.Count - 1)
         End If
         Dim voiceSelectionObject As New SpVoice()
         Dim voices As SpObjectToken = Nothing

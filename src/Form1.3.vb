@@ -293,7 +293,7 @@ Partial Public Class Form1
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
 
         If e.Button = MouseButtons.Right Then
-            ContextMenuStrip1.Location = e.Location
+            ContextMenuStrip1.Location = PointToScreen(e.Location)
             ContextMenuStrip1.Show()
         End If
 

@@ -84,9 +84,9 @@ Partial Public Class Form1
             If openfile.ShowDialog() = DialogResult.OK Then
                 Dim selectedfile As String = openfile.FileName
                 ' Loaded as plain text, so any markup in the file shows as literal characters. The
-                ' loaded text is then placed on the clipboard.
+                ' loaded text is then placed on the clipboard, unless the file is empty.
                 svdfileRichTextBox.LoadFile(selectedfile, RichTextBoxStreamType.PlainText)
-                Clipboard.SetText(svdfileRichTextBox.Text)
+                If svdfileRichTextBox.Text <> "" Then Clipboard.SetText(svdfileRichTextBox.Text)
             End If
         End If
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class Form1
             svdfileRichTextBox.Text = ""
             Dim openfile As New OpenFileDialog
             openfile.Title = ("Please Select Saved Sound File")
-            openfile.Filter = ("Sound files|*.mp3;*.wav")
+            openfile.Filter = ("Sound files(*.wav)|*.wav")
             openfile.FileName = ""
             openfile.InitialDirectory = "C:\Program Files\Clip Reader\Files"
             If openfile.ShowDialog() = DialogResult.OK Then
@@ -307,11 +307,11 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub wavflemakr()
 
-        ' With no voice chosen, the voice list is loaded and the third entry is used. This needs
-        ' at least three voices in the list.
+        ' With no voice chosen, an empty voice list is loaded and the third entry is used, or the
+        ' last one when fewer than three are listed.
         If Me.VoicesComboBox.SelectedIndex = -1 Then
-            lodevoices()
-            Me.VoicesComboBox.SelectedIndex = 2
+            If Me.VoicesComboBox.Items.Count = 0 Then lodevoices()
+            Me.VoicesComboBox.SelectedIndex = Math.Min(2, Me.VoicesComboBox.Items.Count - 1)
         End If
         Try
 
@@ -354,8 +354,9 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgBox(Err.Description.ToString)
             Err.Clear()
+            Exit Sub
         End Try
-        ' This runs even when recording failed, so the copy uses whatever the work file last held.
+        ' Reached only when the recording raised no error.
         Try
             Dim savefile As New System.Windows.Forms.SaveFileDialog
             Dim username As String
@@ -462,12 +463,12 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Round-trips the text box through print.txt in the startup folder. It refills both
+    ''' Round-trips the text box through print.txt in the user's temp folder. It refills both
     ''' documentContents and stringToPrint, so it must run before each preview, because PrintPage
     ''' uses up stringToPrint.
     ''' </summary>
     Public Sub ReadDocument()
-        Dim printfilepath As String = Application.StartupPath & "\print.txt"
+        Dim printfilepath As String = Path.Combine(Path.GetTempPath(), "print.txt")
         Me.dsktpTextBox.SaveFile(printfilepath.ToString, RichTextBoxStreamType.PlainText)
 
         PrintDocument1.DocumentName = "print.txt"

@@ -29,8 +29,8 @@ Public Class ebookreader
 
         If VoicesComboBox.SelectedIndex = -1 Then
             ' Index 2 is the third entry left after lodevoices filters its list. With fewer than
-            ' three voices listed, this assignment throws ArgumentOutOfRangeException.
-            VoicesComboBox.SelectedIndex = 2 'avoid unselected item on voice selection
+            ' three voices listed, the last one is used.
+            VoicesComboBox.SelectedIndex = Math.Min(2, VoicesComboBox.Items.Count - 1) 'avoid unselected item on voice selection
         End If
 
         'Read the text box contents - fast speed via COM object using enumeration
@@ -1774,8 +1774,8 @@ Public Class ebookreader
 
         REM load the page stamped text for reading everything
         If rdevrythnCheckBox.CheckState = CheckState.Checked Then
-            ' RichTextBox2 receives the stamped text only when Read All is already checked at load
-            ' time. Checking it later leaves RichTextBox2 as it was.
+            ' RichTextBox2 receives the stamped text here only when Read All is already checked at
+            ' load time. When it is checked later, strtreading fills it.
             RichTextBox2.LoadFile(pagestre.ToString(), RichTextBoxStreamType.PlainText)
         Else
         End If
@@ -1875,8 +1875,9 @@ Public Class ebookreader
             Exit Sub
         End If
 
-        ' RichTextBox2 holds the stamped book only if it was filled at load time.
+        ' RichTextBox2 is filled again from Temp.txt, since it may be empty or hold a page range.
         If rdevrythnCheckBox.CheckState = CheckState.Checked Then
+            RichTextBox2.LoadFile("C:\Program Files\Clip Reader\Bookmarks\Temp.txt", RichTextBoxStreamType.PlainText)
             ' Assigning to voicebox speaks through its TextChanged handler. If voicebox already
             ' holds exactly this text, nothing is spoken. Stamp words such as "Page1" are spoken
             ' with the rest.
@@ -2082,10 +2083,10 @@ Public Class ebookreader
         If VoicesComboBox.SelectedIndex = -1 Then
             'avoid unselected item on voice selection
             'Load the max voice selection if not already done
-            lodevoices()
-            ' The same rule as in voicebox_TextChanged: index 2 needs at least three listed
-            ' voices.
-            VoicesComboBox.SelectedIndex = 2
+            If VoicesComboBox.Items.Count = 0 Then lodevoices()
+            ' The same rule as in voicebox_TextChanged: index 2, or the last voice when fewer
+            ' than three are listed.
+            VoicesComboBox.SelectedIndex = Math.Min(2, VoicesComboBox.Items.Count - 1)
         End If
 
         'Read the text box contents - fast speed via COM object using enumeration
@@ -2157,7 +2158,7 @@ Public Class ebookreader
     ''' Opens a second reader window with the same book path and hides this one. After a pause, it
     ''' speaks RichTextBox2 from this hidden form.
     ''' </summary>
-    Public Sub nwfrmlaunch()
+    Public Async Sub nwfrmlaunch()
         Dim TestForm2 As New ebookreader()
         TestForm2.Show()
 
@@ -2166,9 +2167,9 @@ Public Class ebookreader
         TestForm2.booklocTextBox.Text = booklocTextBox.Text
         'then copy the text to the speech string
         Me.Visible = False
-        ' Sleep blocks the calling thread for 15000 ms. Called from the form, the window processes
-        ' no messages during that time.
-        Thread.Sleep(15000) 'waits for audio to load
+        ' Waits 15000 ms without blocking the calling thread, so both windows keep processing
+        ' messages.
+        Await Task.Delay(15000) 'waits for audio to load
 
         ' Speaks through voicebox_TextChanged on this form.
         voicebox.Text() = RichTextBox2.Text
@@ -2347,6 +2348,7 @@ Public Class ebookreader
             booklocTextBox.Text = readbootmark.ReadLine.ToString()
             ' Converted to Integer implicitly, so the second line must be a whole number.
             varbkmarkreadin = readbootmark.ReadLine.ToString()
+            readbootmark.Close()
             ' Page n stands at list index n - 1 (see lodestrtcombo), so the page must lie in 1 to
             ' 500 or the assignment throws. Setting it raises PgStrtComboBox_TextChanged, so the
             ' five-page limit for unpaid copies applies here as well.
@@ -2355,10 +2357,10 @@ Public Class ebookreader
                       & "select the desired stop page.", , "Clip Reader Message")
             REM waiting for stop page select in the stop page combo box
 
+            ' Runs only when a bookmark was chosen. The book must then be loaded again before
+            ' reading, which strtreading enforces by refusing an empty book box.
+            bookTextBox.Clear()
         End If
-        ' Runs whether or not a bookmark was chosen. The book must then be loaded again before
-        ' reading, which strtreading enforces by refusing an empty book box.
-        bookTextBox.Clear()
     End Sub
 
 

@@ -37,8 +37,8 @@ Public Class xtractit
 
     ''' <summary>
     ''' The editor takes the upper half of the form and Web1 the lower half; the 80 px leaves side
-    ''' margins. Clicking Detect starts watching IE windows right away, and readTimer starts reading
-    ''' the clipboard.
+    ''' margins. Detect's click handler starts watching IE windows right away, and readTimer starts
+    ''' reading the clipboard.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -47,7 +47,7 @@ Public Class xtractit
         dsktpTextBox.Height = Me.Height - (Me.Height \ 2)
         Web1.Height = Me.Height \ 2
         Web1.Width = Me.Width - 80
-        DtctButton.PerformClick()
+        DtctButton_Click(DtctButton, EventArgs.Empty)
         readTimer.Start()
 
         lodevoices()
@@ -284,14 +284,17 @@ Public Class xtractit
                 ie = winIE.Application
                 bando = ie.Document
                 line = bando.url
-                currentIEBox.Text = ""
-                currentIEBox.Text = line
+                ' Only the first window is mirrored; the later ones are quit below.
+                If i = 1 Then
+                    currentIEBox.Text = ""
+                    currentIEBox.Text = line
 
-                If followCheckBox.CheckState = CheckState.Checked And webgoBox.Text.ToString <> winIE.LocationURL.ToString Then
+                    If followCheckBox.CheckState = CheckState.Checked And webgoBox.Text.ToString <> winIE.LocationURL.ToString Then
 
-                    Web1.Navigate(winIE.LocationURL)
-                    webgoBox.Text = winIE.LocationURL
+                        Web1.Navigate(winIE.LocationURL)
+                        webgoBox.Text = winIE.LocationURL
 
+                    End If
                 End If
 
                 ' Decrementing keeps i at 1, so every later IE window in the same pass is also
@@ -359,8 +362,8 @@ Public Class xtractit
             Exit Sub
         Else
 
-            ' voicebox isn't cleared first, so pressing again with unchanged text raises no
-            ' TextChanged and speaks nothing.
+            ' Cleared first, so pressing again with unchanged text still raises TextChanged.
+            voicebox.Text = ""
             voicebox.Text = dsktpTextBox.Text
 
         End If
@@ -440,11 +443,11 @@ Public Class xtractit
     Private documentContents As String
     Private stringToPrint As String
     ''' <summary>
-    ''' Writes the editor to print.txt next to the executable, overwriting it each time, and reads
-    ''' it back, so documentContents and stringToPrint hold its plain text.
+    ''' Writes the editor to print.txt in the user's temp folder, overwriting it each time, and
+    ''' reads it back, so documentContents and stringToPrint hold its plain text.
     ''' </summary>
     Sub ReadDocument()
-        Dim fileLocation As String = Application.StartupPath + "\print.txt"
+        Dim fileLocation As String = IO.Path.Combine(IO.Path.GetTempPath(), "print.txt")
         dsktpTextBox.SaveFile(fileLocation.ToString, RichTextBoxStreamType.PlainText)
         PrintDocument1.DocumentName = "print.txt"
         Using streamToPrint As New IO.FileStream(fileLocation, IO.FileMode.Open)
@@ -720,12 +723,12 @@ Public Class xtractit
     ''' </summary>
     Public Sub wavflemakr()
 
-        ' Because lodevoices appends, this adds duplicates when the list is already filled but
-        ' nothing is selected.
+        ' Because lodevoices appends, the list is loaded only when it is empty. Index 2 is the
+        ' default, or the last voice when fewer than three are listed.
         If Me.VoicesComboBox.SelectedIndex = -1 Then
 
-            lodevoices()
-            Me.VoicesComboBox.SelectedIndex = 2
+            If Me.VoicesComboBox.Items.Count = 0 Then lodevoices()
+            Me.VoicesComboBox.SelectedIndex = Math.Min(2, Me.VoicesComboBox.Items.Count - 1)
 
         End If
 
@@ -765,10 +768,12 @@ Public Class xtractit
         Catch ex As Exception
             MsgBox(Err.Description.ToString)
             Err.Clear()
+            Exit Sub
         End Try
 
-        ' Copies whatever Page.wav exists. When no voice matched above, that is the file from an
-        ' earlier run, or the copy fails and the message shows.
+        ' Reached only when the recording raised no error. Copies whatever Page.wav exists: when
+        ' no voice matched above, that is the file from an earlier run, or the copy fails and the
+        ' message shows.
         Try
             Dim mysave As New SaveFileDialog
             mysave.InitialDirectory = "C:\Program Files\Clip Reader\Files"
@@ -789,7 +794,7 @@ Public Class xtractit
 
     ''' <summary>
     ''' Puts the chosen saved text on the clipboard, where recording and the clipboard reader pick
-    ''' it up. Clipboard.SetText throws when the file's text is empty.
+    ''' it up. An empty file leaves the clipboard as it was, since Clipboard.SetText refuses "".
     ''' </summary>
     Private Sub plybktxtMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles plybktxtMenuItem.Click
 
@@ -816,7 +821,7 @@ Public Class xtractit
                 strfile = dlg.FileName
                 Form1.svdfileRichTextBox.LoadFile(strfile, RichTextBoxStreamType.PlainText)
 
-                Clipboard.SetText(Form1.svdfileRichTextBox.Text)
+                If Form1.svdfileRichTextBox.Text <> "" Then Clipboard.SetText(Form1.svdfileRichTextBox.Text)
 
             End If
 
@@ -839,7 +844,7 @@ Public Class xtractit
 
             Dim dlg As New OpenFileDialog
             dlg.Title = "Please Select Saved Sound File"
-            dlg.Filter = "Sound files|*.mp3;*.wav"
+            dlg.Filter = "Sound files(*.wav)|*.wav"
             dlg.FileName = ""
             dlg.InitialDirectory = "C:\Program Files\Clip Reader\Files"
 
@@ -905,9 +910,8 @@ Public Class xtractit
 
         If Me.VoicesComboBox.SelectedIndex = -1 Then
 
-            ' Index 2 needs at least three voices in the list after lodevoices' filtering; with
-            ' fewer, setting it throws.
-            Me.VoicesComboBox.SelectedIndex = 2
+            ' Index 2, or the last voice when fewer than three are left after lodevoices' filtering.
+            Me.VoicesComboBox.SelectedIndex = Math.Min(2, Me.VoicesComboBox.Items.Count - 1)
 
         End If
 
@@ -967,8 +971,8 @@ Public Class xtractit
 
         If Me.VoicesComboBox.SelectedIndex = -1 Then
 
-            lodevoices()
-            Me.VoicesComboBox.SelectedIndex = 2
+            If Me.VoicesComboBox.Items.Count = 0 Then lodevoices()
+            Me.VoicesComboBox.SelectedIndex = Math.Min(2, Me.VoicesComboBox.Items.Count - 1)
 
         End If
 

@@ -32,4 +32,33 @@ Public Class ClipboardTests
         Assert.True(WavSeconds(small) > 10)
         Ui.WaitFor(Function() Opened().Contains("C:/Program Files/Clip Reader/Bookmarks/small.wav"), 10)
     End Sub
+
+    <Fact>
+    Public Sub With_one_voice_and_none_chosen_copied_text_small_wav_and_high_speed_use_that_voice()
+        Dim copy As String = NewFile(Files, ".wav")
+        WithOneVoice(f.VoicesComboBox, AddressOf f.lodevoices,
+                     Sub()
+                         Ui.Act(Sub() Clipboard.SetText("Read with the one voice"))
+                         WaitSpoken("Read with the one voice")
+                         Assert.Contains("Clip Reader: File saved to folder.", Ui.Act(Sub()
+                                                                                         f.VoicesComboBox.SelectedIndex = -1
+                                                                                         f.shrtwavmakr()
+                                                                                         f.VoicesComboBox.SelectedIndex = -1
+                                                                                         f.RecordToolStripMenuItem.PerformClick()
+                                                                                     End Sub, copy))
+                     End Sub)
+        Assert.Equal(3, SpokenCount("Read with the one voice"))
+    End Sub
+
+    <Fact>
+    Public Sub When_speaking_fails_the_error_is_shown()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", "/nonexistent")
+        Try
+            Ui.Act(Sub() Clipboard.SetText("Copied while espeak-ng is missing"))
+            Ui.WaitFor(Function() Ui.HasMessage("Cannot find the specified file"), 20)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Sub
 End Class

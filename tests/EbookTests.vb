@@ -41,14 +41,33 @@ Public Class EbookTests
     End Sub
 
     <Fact>
-    Public Sub Start_with_read_all_speaks_the_stamped_book()
-        Ui.Act(Sub() reader.rdevrythnCheckBox.Checked = True, "Yes")
+    Public Sub Start_with_read_all_checked_after_a_page_range_speaks_the_stamped_book()
         Ui.Act(Sub()
                    reader.booklocTextBox.Text = book
                    reader.lodeButton.PerformClick()
-                   reader.strButton.PerformClick()
                End Sub)
+        Start(2, 3)
+        Ui.Act(Sub() reader.rdevrythnCheckBox.Checked = True, "Yes")
+        Ui.Act(Sub() reader.strButton.PerformClick())
         Assert.Equal(1, SpokenCount(Stamped))
+    End Sub
+
+    <Fact>
+    Public Sub With_one_voice_and_none_chosen_speak_all_and_a_page_range_are_read()
+        Dim all As String = "Intro  1 Alpha words on page one. 2 Beta words on page two. 3 Gamma words on page three."
+        Dim range As String = "Page2  Beta words on page two.  "
+        Dim before As Integer = SpokenCount(all) + SpokenCount(range)
+        WithOneVoice(reader.VoicesComboBox, AddressOf reader.lodevoices,
+                     Sub()
+                         Ui.Act(Sub()
+                                    reader.booklocTextBox.Text = book
+                                    reader.lodeButton.PerformClick()
+                                    reader.SpeakAllToolStripMenuItem.PerformClick()
+                                    reader.VoicesComboBox.SelectedIndex = -1
+                                End Sub)
+                         Start(2, 3)
+                     End Sub)
+        Assert.Equal(before + 2, SpokenCount(all) + SpokenCount(range))
     End Sub
 
     <Fact>
@@ -123,6 +142,9 @@ Public Class EbookTests
         Assert.Equal(picked, Ui.Get(Function() reader.booklocTextBox.Text))
         Ui.Act(Sub() reader.lodeButton.PerformClick())
         Assert.StartsWith("Intro", Ui.Get(Function() reader.bookTextBox.Text))
+        ' The bookmark file is free again once it has been loaded.
+        shown = Ui.Act(Sub() reader.BkmrkMenuItem.PerformClick())
+        Assert.Equal({": Bookmark saved for: " & name}, shown.Select(Function(m) m.Substring(m.IndexOf(":"))))
     End Sub
 
     <Fact>

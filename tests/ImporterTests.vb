@@ -19,12 +19,14 @@ Public Class ImporterTests
                End Sub)
     End Sub
 
-    ''' <summary>An Internet Explorer window opened through the stand-in at an address.</summary>
-    Private Sub OpenWindow(address As String)
+    ''' <summary>Internet Explorer windows opened at once through the stand-in, one an address.</summary>
+    Private Sub OpenWindow(ParamArray addresses() As String)
         Ui.Act(Sub()
-                   Dim window As New SHDocVw.InternetExplorer
-                   window.Navigate(address)
-                   windows.Add(window)
+                   For Each address As String In addresses
+                       Dim window As New SHDocVw.InternetExplorer
+                       window.Navigate(address)
+                       windows.Add(window)
+                   Next
                End Sub)
     End Sub
 
@@ -57,11 +59,10 @@ Public Class ImporterTests
     End Sub
 
     <Fact>
-    Public Sub Detect_follows_the_browser_window_and_quits_a_second_one()
-        OpenWindow("http://localhost/first")
-        OpenWindow("http://localhost/second")
-        Ui.WaitFor(Function() New SHDocVw.ShellWindows().Cast(Of Object)().Count() = 1 AndAlso importer.webgoBox.Text = "http://localhost/first", 10)
-        Assert.Equal("http://localhost/first", Ui.Get(Function() importer.currentIEBox.Text))
+    Public Sub Detect_follows_the_first_browser_window_and_quits_a_second_one()
+        OpenWindow("http://localhost/first", "http://localhost/second")
+        Ui.WaitFor(Function() New SHDocVw.ShellWindows().Cast(Of Object)().Count() = 1, 10)
+        Assert.Equal({"http://localhost/first", "http://localhost/first"}, Ui.Get(Function() {importer.webgoBox.Text, importer.currentIEBox.Text}))
     End Sub
 
     <Fact>
@@ -103,11 +104,12 @@ Public Class ImporterTests
                    importer.ContextMenuStrip1.Close()
                    importer.dsktpTextBox.Text = "The importer reads this. And this."
                    importer.spkallButton.PerformClick()
+                   importer.spkallButton.PerformClick()
                    importer.dsktpTextBox.Select(25, 9)
                    importer.SpkSlctnMowseMenu.PerformClick()
                    importer.spdButton.PerformClick()
                End Sub)
-        Assert.Equal(1, SpokenCount("The importer reads this. And this."))
+        Assert.Equal(2, SpokenCount("The importer reads this. And this."))
         Assert.Equal(1, SpokenCount("And this."))
         WaitSpoken("This is some sample text to listen to")
         Assert.Equal({"Clip Reader: No text selected!"}, Ui.Act(Sub()
@@ -147,10 +149,31 @@ Public Class ImporterTests
         Ui.Act(Sub() Clipboard.SetText("Something else"))
         Ui.Act(Sub() importer.plybktxtMenuItem.PerformClick(), saved)
         Assert.Equal("Imported and kept", Ui.Get(Function() Clipboard.GetText()))
+        Dim empty As String = NewFile(Files, ".txt")
+        File.WriteAllText(empty, "")
+        Assert.Empty(Ui.Act(Sub() importer.plybktxtMenuItem.PerformClick(), empty))
+        Assert.Equal("Imported and kept", Ui.Get(Function() Clipboard.GetText()))
         Assert.Empty(Ui.Act(Sub()
                                 importer.WavFileMenuItem.PerformClick()
                                 importer.StpMenuItem.PerformClick()
                             End Sub, recorded))
+    End Sub
+
+    <Fact>
+    Public Sub With_one_voice_and_none_chosen_speak_all_and_record_use_that_voice()
+        Dim recorded As String = NewFile(Files, ".wav")
+        WithOneVoice(importer.VoicesComboBox, AddressOf importer.lodevoices,
+                     Sub()
+                         Assert.Contains("Clip Reader: File saved to folder.", Ui.Act(Sub()
+                                                                                         importer.dsktpTextBox.Text = "Spoken with the one voice"
+                                                                                         importer.spkallButton.PerformClick()
+                                                                                         importer.VoicesComboBox.SelectedIndex = -1
+                                                                                         Clipboard.SetText("Recorded with the one voice")
+                                                                                         importer.RecordToolStripMenuItem.PerformClick()
+                                                                                     End Sub, recorded))
+                     End Sub)
+        Assert.Equal(1, SpokenCount("Spoken with the one voice"))
+        Assert.True(WavSeconds(recorded) > 0.5)
     End Sub
 
     <Fact>

@@ -10,6 +10,10 @@ Public Class PlaybackTests
         Ui.Act(Sub() f.plybktxtMenuItem.PerformClick(), saved)
         Assert.Equal("Played back from a file", Ui.Get(Function() Clipboard.GetText()))
         WaitSpoken("Played back from a file")
+        Dim empty As String = NewFile(Files, ".txt")
+        File.WriteAllText(empty, "")
+        Assert.Empty(Ui.Act(Sub() f.plybktxtMenuItem.PerformClick(), empty))
+        Assert.Equal("Played back from a file", Ui.Get(Function() Clipboard.GetText()))
     End Sub
 
     <Fact>

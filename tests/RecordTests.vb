@@ -17,7 +17,7 @@ Public Class RecordTests
             WaitSpoken("Recorded as it is read")
             Dim channels, rate, bits As Integer
             Assert.InRange(WavSeconds(first, channels, rate, bits), 0.0, elapsed)
-            Assert.Equal({32, 22050, 16}, {channels, rate, bits})
+            Assert.Equal({2, 22050, 16}, {channels, rate, bits})
             Assert.Equal(File.ReadAllBytes(first), File.ReadAllBytes(copy))
         Finally
             Ui.Act(Sub() f.RcrdCombo.Text = "Off")

@@ -81,6 +81,30 @@ Public Module Support
         End Try
     End Function
 
+    ''' <summary>
+    ''' Runs a test's steps as on a machine with one voice: while VOICES is set, helpers/espeak-ng
+    ''' lists one voice, and the form's voice list is loaded again with none chosen. Then all the
+    ''' voices are listed again and the chosen one is chosen again.
+    ''' </summary>
+    Public Sub WithOneVoice(voices As ToolStripComboBox, lodevoices As Action, steps As Action)
+        Dim chosen As Integer = Ui.Get(Function() voices.SelectedIndex)
+        Dim reload As Action = Sub()
+                                   voices.Items.Clear()
+                                   lodevoices()
+                               End Sub
+        Environment.SetEnvironmentVariable("VOICES", "1")
+        Try
+            Ui.Act(reload)
+            steps()
+        Finally
+            Environment.SetEnvironmentVariable("VOICES", Nothing)
+            Ui.Act(Sub()
+                       reload()
+                       voices.SelectedIndex = chosen
+                   End Sub)
+        End Try
+    End Sub
+
     ''' <summary>A path in the working folder for a file a test writes.</summary>
     Public Function NewFile(folder As String, extension As String) As String
         Return Path.Combine(folder, Guid.NewGuid().ToString("N").Substring(0, 8) & extension)
