@@ -40,7 +40,7 @@ Partial Class Form1
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents spkalltextMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TxtSlctnMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents rapeteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RepeatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lodeTimer As System.Windows.Forms.Timer
     Friend WithEvents txtLode As System.Windows.Forms.TextBox
     Friend WithEvents cpyMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -48,8 +48,8 @@ Partial Class Form1
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.spkalltextMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TxtSlctnMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.rapeteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PawsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RepeatToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EbookMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EbookReaderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.pawsebookToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.WbpgImprtMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -224,7 +224,7 @@ Partial Class Form1
         'MenuStrip1
         '
         Me.MenuStrip1.BackColor = System.Drawing.Color.Crimson
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.ToolStripMenuItem7, Me.ToolStripMenuItem5, Me.DskMainMenuItem, Me.ToolStripMenuItem3, Me.PawsMenuItem, Me.WbpgImprtMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem6, Me.ToolStripMenuItem4, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.ToolStripMenuItem7, Me.ToolStripMenuItem5, Me.DskMainMenuItem, Me.ToolStripMenuItem3, Me.EbookMenuItem, Me.WbpgImprtMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem6, Me.ToolStripMenuItem4, Me.HelpToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1205, 24)
@@ -389,7 +389,7 @@ Partial Class Form1
         'ToolStripMenuItem3
         '
         Me.ToolStripMenuItem3.BackColor = System.Drawing.Color.Crimson
-        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.spkalltextMenuItem, Me.TxtSlctnMenuItem, Me.rapeteToolStripMenuItem})
+        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.spkalltextMenuItem, Me.TxtSlctnMenuItem, Me.RepeatToolStripMenuItem})
         Me.ToolStripMenuItem3.ForeColor = System.Drawing.SystemColors.ButtonFace
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Size = New System.Drawing.Size(96, 20)
@@ -411,22 +411,22 @@ Partial Class Form1
         Me.TxtSlctnMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.TxtSlctnMenuItem.Text = "Text Selection"
         '
-        'rapeteToolStripMenuItem
+        'RepeatToolStripMenuItem
         '
-        Me.rapeteToolStripMenuItem.BackColor = System.Drawing.Color.Crimson
-        Me.rapeteToolStripMenuItem.ForeColor = System.Drawing.SystemColors.ButtonFace
-        Me.rapeteToolStripMenuItem.Name = "rapeteToolStripMenuItem"
-        Me.rapeteToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.rapeteToolStripMenuItem.Text = "Repeat"
+        Me.RepeatToolStripMenuItem.BackColor = System.Drawing.Color.Crimson
+        Me.RepeatToolStripMenuItem.ForeColor = System.Drawing.SystemColors.ButtonFace
+        Me.RepeatToolStripMenuItem.Name = "RepeatToolStripMenuItem"
+        Me.RepeatToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.RepeatToolStripMenuItem.Text = "Repeat"
         '
-        'PawsMenuItem
+        'EbookMenuItem
         '
-        Me.PawsMenuItem.BackColor = System.Drawing.Color.Crimson
-        Me.PawsMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EbookReaderToolStripMenuItem, Me.pawsebookToolStripMenuItem})
-        Me.PawsMenuItem.ForeColor = System.Drawing.SystemColors.ButtonFace
-        Me.PawsMenuItem.Name = "PawsMenuItem"
-        Me.PawsMenuItem.Size = New System.Drawing.Size(57, 20)
-        Me.PawsMenuItem.Text = "E-Book"
+        Me.EbookMenuItem.BackColor = System.Drawing.Color.Crimson
+        Me.EbookMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EbookReaderToolStripMenuItem, Me.pawsebookToolStripMenuItem})
+        Me.EbookMenuItem.ForeColor = System.Drawing.SystemColors.ButtonFace
+        Me.EbookMenuItem.Name = "EbookMenuItem"
+        Me.EbookMenuItem.Size = New System.Drawing.Size(57, 20)
+        Me.EbookMenuItem.Text = "E-Book"
         '
         'EbookReaderToolStripMenuItem
         '

@@ -305,7 +305,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub rapeteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RepeatMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim ps As Process() = Process.GetProcesses()
         For Each p As Process In ps
@@ -678,7 +678,7 @@ errorhandler:
         UndoToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub rapeteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rapeteToolStripMenuItem.Click
+    Private Sub RepeatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepeatToolStripMenuItem.Click
         Dim ps As Process() = Process.GetProcesses()
         For Each p As Process In ps
             If p.ProcessName = "Repeater".ToString Then

@@ -43,7 +43,7 @@ Partial Public Class Form1
     Friend WithEvents WebPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents sclctallMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents spdButton As System.Windows.Forms.Button
-    Friend WithEvents PawsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EbookMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EbookReaderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents pawsebookToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents hiddnvoiceboxTextBox As System.Windows.Forms.TextBox

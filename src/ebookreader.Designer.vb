@@ -38,7 +38,7 @@ Partial Class ebookreader
         Me.PgeStpComboBox = New System.Windows.Forms.ToolStripComboBox()
         Me.SvPlybkMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LastPageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BkmrkMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LodeBkmrkMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SpeakToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -117,7 +117,7 @@ Partial Class ebookreader
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.SaveToolStripMenuItem, Me.SpeakToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.LastPageToolStripMenuItem, Me.SpeakToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1378, 24)
@@ -188,14 +188,14 @@ Partial Class ebookreader
         Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.ExitToolStripMenuItem.Text = "Close"
         '
-        'SaveToolStripMenuItem
+        'LastPageToolStripMenuItem
         '
-        Me.SaveToolStripMenuItem.BackColor = System.Drawing.SystemColors.HotTrack
-        Me.SaveToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BkmrkMenuItem, Me.LodeBkmrkMenuItem})
-        Me.SaveToolStripMenuItem.ForeColor = System.Drawing.SystemColors.ButtonHighlight
-        Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
-        Me.SaveToolStripMenuItem.Size = New System.Drawing.Size(69, 20)
-        Me.SaveToolStripMenuItem.Text = "Last Page"
+        Me.LastPageToolStripMenuItem.BackColor = System.Drawing.SystemColors.HotTrack
+        Me.LastPageToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BkmrkMenuItem, Me.LodeBkmrkMenuItem})
+        Me.LastPageToolStripMenuItem.ForeColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.LastPageToolStripMenuItem.Name = "LastPageToolStripMenuItem"
+        Me.LastPageToolStripMenuItem.Size = New System.Drawing.Size(69, 20)
+        Me.LastPageToolStripMenuItem.Text = "Last Page"
         '
         'BkmrkMenuItem
         '
@@ -382,7 +382,7 @@ Partial Class ebookreader
     Friend WithEvents PgStrtComboBox As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents PgeStpComboBox As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BkmrkMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LodeBkmrkMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SpeakToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

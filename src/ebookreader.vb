@@ -80,7 +80,7 @@ Public Class ebookreader
     ''' the form, leaving 80 pixels of width and 125 of height for the margins and the controls
     ''' above.
     ''' </summary>
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ebookreader_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Load a voice on program run
         lodevoices()
         lodestrtcombo()

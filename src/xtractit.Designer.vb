@@ -70,7 +70,7 @@ Partial Class xtractit
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
         Me.spkalltextMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TxtSlctnMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.rapeteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.RepeatToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.RecordToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
@@ -433,7 +433,7 @@ Partial Class xtractit
         'ToolStripMenuItem3
         '
         Me.ToolStripMenuItem3.BackColor = System.Drawing.Color.Blue
-        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.spkalltextMenuItem, Me.TxtSlctnMenuItem, Me.rapeteToolStripMenuItem})
+        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.spkalltextMenuItem, Me.TxtSlctnMenuItem, Me.RepeatToolStripMenuItem})
         Me.ToolStripMenuItem3.ForeColor = System.Drawing.SystemColors.ButtonFace
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Size = New System.Drawing.Size(96, 20)
@@ -455,13 +455,13 @@ Partial Class xtractit
         Me.TxtSlctnMenuItem.Size = New System.Drawing.Size(147, 22)
         Me.TxtSlctnMenuItem.Text = "Text Selection"
         '
-        'rapeteToolStripMenuItem
+        'RepeatToolStripMenuItem
         '
-        Me.rapeteToolStripMenuItem.BackColor = System.Drawing.Color.Blue
-        Me.rapeteToolStripMenuItem.ForeColor = System.Drawing.SystemColors.ButtonFace
-        Me.rapeteToolStripMenuItem.Name = "rapeteToolStripMenuItem"
-        Me.rapeteToolStripMenuItem.Size = New System.Drawing.Size(147, 22)
-        Me.rapeteToolStripMenuItem.Text = "Repeat"
+        Me.RepeatToolStripMenuItem.BackColor = System.Drawing.Color.Blue
+        Me.RepeatToolStripMenuItem.ForeColor = System.Drawing.SystemColors.ButtonFace
+        Me.RepeatToolStripMenuItem.Name = "RepeatToolStripMenuItem"
+        Me.RepeatToolStripMenuItem.Size = New System.Drawing.Size(147, 22)
+        Me.RepeatToolStripMenuItem.Text = "Repeat"
         '
         'ToolStripMenuItem2
         '
@@ -656,7 +656,7 @@ Partial Class xtractit
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents spkalltextMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TxtSlctnMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents rapeteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RepeatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RecordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SavAsMenuItem As System.Windows.Forms.ToolStripMenuItem

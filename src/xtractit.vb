@@ -24,7 +24,7 @@ Public Class xtractit
     ''' Writing the final URL back, after any redirect, makes the detect timer's early exit match
     ''' this page.
     ''' </summary>
-    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Web1.DocumentCompleted
+    Private Sub Web1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Web1.DocumentCompleted
 
         webgoBox.Text = Web1.Document.Url.ToString
 
@@ -40,7 +40,7 @@ Public Class xtractit
     ''' margins. Detect's click handler starts watching IE windows right away, and readTimer starts
     ''' reading the clipboard.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub xtractit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TrackBar1.Value = 5
         dsktpTextBox.Width = Me.Width - 80
@@ -686,7 +686,7 @@ Public Class xtractit
     ''' Only one Repeater process runs at a time: an existing one is reported instead of starting
     ''' another.
     ''' </summary>
-    Private Sub rapeteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rapeteToolStripMenuItem.Click
+    Private Sub RepeatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepeatToolStripMenuItem.Click
         Dim p As Process
         For Each p In Process.GetProcesses
             If p.ProcessName = "Repeater".ToString Then

@@ -90,9 +90,9 @@ Public Class DesktopTests
 
     <Fact>
     Public Sub Repeat_reads_the_copied_passage_again_while_the_repeat_box_is_open()
-        Ui.Act(Sub() f.rapeteToolStripMenuItem.PerformClick())
+        Ui.Act(Sub() f.RepeatToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 1, 10)
-        Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() f.rapeteToolStripMenuItem.PerformClick()))
+        Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() f.RepeatToolStripMenuItem.PerformClick()))
         Ui.Act(Sub() Clipboard.SetText("Say it again"))
         ' The program reads again and again without pumping its window, so only files are watched
         ' until the box is closed.
@@ -110,7 +110,7 @@ Public Class DesktopTests
 
     <Fact>
     Public Sub Hide_closes_the_repeat_box()
-        Ui.Act(Sub() f.rapeteToolStripMenuItem.PerformClick())
+        Ui.Act(Sub() f.RepeatToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 1, 10)
         Ui.Act(Sub() f.HdToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 0, 10)

@@ -178,9 +178,9 @@ Public Class ImporterTests
 
     <Fact>
     Public Sub Editor_repeat_starts_the_repeat_box_once()
-        Ui.Act(Sub() importer.rapeteToolStripMenuItem.PerformClick())
+        Ui.Act(Sub() importer.RepeatToolStripMenuItem.PerformClick())
         Ui.WaitFor(Function() Process.GetProcessesByName("Repeater").Length = 1, 10)
-        Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() importer.rapeteToolStripMenuItem.PerformClick()))
+        Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() importer.RepeatToolStripMenuItem.PerformClick()))
         CloseRepeatBox()
     End Sub
 
