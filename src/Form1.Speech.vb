@@ -14,24 +14,24 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub lodevoices()
         Dim voiceSelectionObject As New SpVoice()
-        Dim voices As SpObjectToken = Nothing
-        For Each voices In voiceSelectionObject.GetVoices
-            If voices.GetDescription.ToString.Contains("Sample".ToString) Then
+        Dim voice As SpObjectToken = Nothing
+        For Each voice In voiceSelectionObject.GetVoices
+            If voice.GetDescription.Contains("Sample") Then
                 Continue For
             End If
-            If voices.GetDescription.ToString.Contains("Chinese".ToString) Then
-                Continue For
-            End If
-
-            If voices.GetDescription.ToString.Contains("Mike".ToString) Then
+            If voice.GetDescription.Contains("Chinese") Then
                 Continue For
             End If
 
-            If voices.GetDescription.ToString.Contains("Mary".ToString) Then
+            If voice.GetDescription.Contains("Mike") Then
                 Continue For
             End If
 
-            VoicesComboBox.Items.Add(voices.GetDescription)
+            If voice.GetDescription.Contains("Mary") Then
+                Continue For
+            End If
+
+            VoicesComboBox.Items.Add(voice.GetDescription)
         Next
 
         voiceSelectionObject = Nothing
@@ -45,11 +45,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub readtxtTime_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles readtxtTime.TextChanged
         If lodeTimer.Enabled = True Then Exit Sub
-        If readtxtTime.Text = "0".ToString Then Exit Sub
-        Dim readtxtTimeVal As String
-        readtxtTimeVal = Me.readtxtTime.Text.ToString
-        Dim readTimVal As Integer
-        readTimVal = CInt(readtxtTimeVal)
+        If readtxtTime.Text = "0" Then Exit Sub
+        Dim readTimVal As Integer = CInt(Me.readtxtTime.Text)
         If readTimVal = 1 Then
             Me.TextBox1.Text = Clipboard.GetText
         End If
@@ -61,10 +58,10 @@ Partial Public Class Form1
             End If
             ' Comparing against the baseline keeps unchanged clipboard text from being read again
             ' on every tick.
-            If Me.TextBox1.Text.ToString = copiedtxt.ToString Then
+            If Me.TextBox1.Text = copiedtxt Then
             Else
-                Me.TextBox1.Text = copiedtxt.ToString
-                voicebox.Text = copiedtxt.ToString
+                Me.TextBox1.Text = copiedtxt
+                voicebox.Text = copiedtxt
             End If
 
         End If
@@ -72,7 +69,7 @@ Partial Public Class Form1
         If readTimVal >= 3 Then
             ' Writing "1" re-enters this handler with value 1, which refreshes the baseline before
             ' the next tick.
-            readtxtTime.Text = "1".ToString
+            readtxtTime.Text = "1"
         End If
 
 
@@ -83,13 +80,7 @@ Partial Public Class Form1
     ''' it back to 1 once it reaches 3.
     ''' </summary>
     Private Sub readTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles readTimer.Tick
-        Dim readtxtTimeVal As String
-        readtxtTimeVal = Me.readtxtTime.Text
-        Dim readTimVal As Integer
-        readTimVal = CInt(readtxtTimeVal)
-        Dim addit As Integer
-        addit = (readTimVal + 1)
-        Me.readtxtTime.Text = addit
+        Me.readtxtTime.Text = CInt(Me.readtxtTime.Text) + 1
     End Sub
 
 
@@ -99,7 +90,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub voicebox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles voicebox.TextChanged
         If xtractit.Visible = True Then Exit Sub
-        If txtLode.Text.ToString = "0".ToString Then
+        If txtLode.Text = "0" Then
             If Me.lodeTimer.Enabled = True Then Exit Sub
             If Me.voicebox.Text = "" Then Exit Sub
             If voicebox.Text.Contains("Are you sure you want to exit") Then Exit Sub
@@ -130,17 +121,10 @@ Partial Public Class Form1
                 End If
             End If
 
-            Dim lenstr As String
-            Dim strlen As Integer
-            strlen = Len(Me.voicebox.Text)
-            lenstr = strlen.ToString
-
-            Dim VOICERECORDVAL As Integer
-            VOICERECORDVAL = CInt(lenstr)
             ' Passages over 500 characters are rendered to a file and opened instead of being read
             ' here, unless recording is on. The file is made from the clipboard, not from
             ' voicebox.
-            If VOICERECORDVAL > 500 And RcrdCombo.Text <> "On".ToString Then
+            If Len(Me.voicebox.Text) > 500 And RcrdCombo.Text <> "On" Then
                 shrtwavmakr()
                 Exit Sub
 
@@ -155,24 +139,16 @@ Partial Public Class Form1
             Dim voice As SpVoice
             Dim computer_processes() As Process = Process.GetProcesses
             voice = New SpVoice
-            Dim RE_VOICE As Integer
             ' The slider value minus 5 becomes the SAPI rate, so 5 reads at normal speed (0), 8
             ' gives +3 and 2 gives -3.
-            RE_VOICE = Me.TrackBar1.Value - 5
-            voice.Rate = RE_VOICE
+            voice.Rate = Me.TrackBar1.Value - 5
             For Each voice_in_list As SpObjectToken In voice.GetVoices
-                Dim cmbval As String
-                Dim vceobjtkn As String
-                vceobjtkn = voice_in_list.GetDescription.ToString
-                cmbval = VoicesComboBox.SelectedItem.ToString
-                Dim selnsee As Boolean
                 ' Every token whose description appears in the selected item is used. The loop
                 ' does not stop at the first match.
-                selnsee = VoicesComboBox.SelectedItem.ToString.Contains(vceobjtkn)
-                If selnsee.ToString = True Then
+                If VoicesComboBox.SelectedItem.ToString.Contains(voice_in_list.GetDescription) Then
                     voice.Voice = voice_in_list
 
-                    If RcrdCombo.Text = "On".ToString Then
+                    If RcrdCombo.Text = "On" Then
                         ' The capture is saved to C:\Temp\First.wav, and saveit copies from there,
                         ' so the folder has to exist before recording starts.
                         If IO.Directory.Exists("C:\Temp") <> True Then
@@ -183,24 +159,22 @@ Partial Public Class Form1
                         ' Recording is opened before Speak so the capture covers the whole
                         ' passage.
                         Call mciSendString("open new Type waveaudio Alias capture", "", 0, 0)
-                        Call mciSendString("set capture bitspersample 16", CLng(0), 0, 0)
-                        Call mciSendString("set capture samplespersec 22050", CLng(0), 0, 0)
+                        Call mciSendString("set capture bitspersample 16", "", 0, 0)
+                        Call mciSendString("set capture samplespersec 22050", "", 0, 0)
                         Call mciSendString("set capture channels " & _
-                        2, CLng(0), 0, 0)
+                        2, "", 0, 0)
                         Call mciSendString("record capture", "", 0, 0)
                     End If
                     ' Without the async flag Speak blocks until speech ends, so the capture is
                     ' saved only after the passage is finished.
-                    voice.Speak(voicebox.Text.ToString, _
+                    voice.Speak(voicebox.Text, _
                             SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
-                    Dim sconds As String
-                    sconds = "save capture C:\Temp\First.wav"
-                    Call mciSendString(sconds, "", 0, 0)
+                    Call mciSendString("save capture C:\Temp\First.wav", "", 0, 0)
                 End If
             Next
 
             voicebox.Text = ""
-            If RcrdCombo.Text = "On".ToString Then
+            If RcrdCombo.Text = "On" Then
                 Call mciSendString("close capture", "", 0, 0)
                 saveit()
             End If
@@ -209,14 +183,14 @@ Partial Public Class Form1
             ' clipboard is written back into voicebox, which re-enters this handler and reads it
             ' again.
             For Each Process_in_list As Process In computer_processes
-                If Process_in_list.ProcessName.ToString = "Repeater".ToString Then
-                    If ListBox1.Items.Contains("Repeater".ToString) Then
-                    ElseIf ListBox1.Items.Contains("Repeater".ToString) = False Then
+                If Process_in_list.ProcessName = "Repeater" Then
+                    If ListBox1.Items.Contains("Repeater") Then
+                    ElseIf ListBox1.Items.Contains("Repeater") = False Then
                         ListBox1.Items.Add("Repeater")
                     End If
                 End If
             Next
-            If ListBox1.Items.Contains("Repeater".ToString) Then
+            If ListBox1.Items.Contains("Repeater") Then
                 ListBox1.Items.Clear()
                 ListBox1.Refresh()
                 Dim processhandeller As Thread
@@ -234,7 +208,7 @@ Partial Public Class Form1
 
 
 ender:
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
         Else
             Exit Sub
@@ -261,29 +235,21 @@ ender:
             VoicesComboBox.SelectedIndex = Math.Min(2, VoicesComboBox.Items.Count - 1)
         End If
         Dim voiceSelectionObject As New SpVoice()
-        Dim voices As SpObjectToken = Nothing
-        Dim selnsee As Boolean
+        Dim voice As SpObjectToken = Nothing
         Dim fileloc As String
-        For Each voices In voiceSelectionObject.GetVoices
-            Dim vceobjtkn As String
-            Dim cmbval As String
-            vceobjtkn = voices.GetDescription.ToString
-            cmbval = VoicesComboBox.SelectedItem.ToString
-            selnsee = VoicesComboBox.SelectedItem.ToString.Contains(vceobjtkn)
-            If selnsee.ToString = True Then
+        For Each voice In voiceSelectionObject.GetVoices
+            If VoicesComboBox.SelectedItem.ToString.Contains(voice.GetDescription) Then
                 Dim outFileStream As New SpFileStream()
                 ' CreateForWrite replaces small.wav on every call, and the Bookmarks folder must
                 ' already exist.
                 outFileStream.Open("C:\Program Files\Clip Reader\Bookmarks\small.wav", _
                 SpeechStreamFileMode.SSFMCreateForWrite, False)
                 voiceSelectionObject.AudioOutputStream = outFileStream
-                voiceSelectionObject.Voice = voices
-                Dim reval As Integer
-                reval = Me.TrackBar1.Value - 5
-                voiceSelectionObject.Rate = reval
+                voiceSelectionObject.Voice = voice
+                voiceSelectionObject.Rate = Me.TrackBar1.Value - 5
                 ' SVSFDefault makes Speak synchronous, so the file is complete before the stream
                 ' is closed.
-                voiceSelectionObject.Speak(Clipboard.GetText.ToString, _
+                voiceSelectionObject.Speak(Clipboard.GetText, _
                 SpeechVoiceSpeakFlags.SVSFDefault)
                 voiceSelectionObject.WaitUntilDone(1)
                 outFileStream.Close()
@@ -298,8 +264,8 @@ ender:
                 MsgBoxStyle.Critical, "Clip Reader Message")
             Exit Sub
         End If
-        If IO.File.Exists(fileloc.ToString) Then
-            Dim p As Process = System.Diagnostics.Process.Start(fileloc)
+        If IO.File.Exists(fileloc) Then
+            System.Diagnostics.Process.Start(fileloc)
         End If
     End Sub
 
@@ -322,7 +288,7 @@ ender:
                 FileCopy("C:\Temp\First.wav", pth + "\" + fn)
             End If
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
         End Try
     End Sub
