@@ -70,7 +70,7 @@ Partial Public Class Form1
             Exit Sub
 
         Else
-            RecipientTextBox.Text = recipient.ToString
+            RecipientTextBox.Text = recipient
 
         End If
 
@@ -89,7 +89,7 @@ Partial Public Class Form1
             Exit Sub
 
         Else
-            usrTextBox.Text = usname.ToString
+            usrTextBox.Text = usname
 
         End If
 
@@ -113,7 +113,7 @@ Partial Public Class Form1
 
 
         'Read password here.
-        Dim tobedecryptedpssword As String = psswrdTextBox.Text.ToString
+        Dim tobedecryptedpssword As String = psswrdTextBox.Text
         'read password encoded as base64 and convert to straight text here
         Dim base64EncodedBytes As Byte()
         base64EncodedBytes = System.Convert.FromBase64String(tobedecryptedpssword)
@@ -135,7 +135,7 @@ Partial Public Class Form1
             Exit Sub
 
         Else
-            srvrhstTextBox.Text = servhost.ToString
+            srvrhstTextBox.Text = servhost
 
         End If
 
@@ -154,7 +154,7 @@ Partial Public Class Form1
             Exit Sub
 
         Else
-            sndrTextBox.Text = sender.ToString
+            sndrTextBox.Text = sender
 
         End If
 
@@ -169,7 +169,7 @@ Partial Public Class Form1
         Dim ema As String = clkey.GetValue("Alert", 0).ToString
         clkey.Close()
 
-        If ema.ToString = "On".ToString Then
+        If ema = "On" Then
             'just send the mail first time back and do not set up the form.
             Call sendmail()
 
@@ -185,7 +185,7 @@ Partial Public Class Form1
             MsgBox("You haven't entered your email user name to send the email." + vbCr + "This will be the user name associated with your email account.")
             'IF NOT cradentials FORM OPEN  LOAD CREADENTIALS FORM.
             For Each myform As Object In Application.OpenForms
-                If (myform.ToString.Contains("Cradentials").ToString()) Then
+                If myform.ToString.Contains("Cradentials") Then
                     forms = 1
                 End If
             Next
@@ -196,7 +196,7 @@ Partial Public Class Form1
         ElseIf psswrdTextBox.Text = "" Then
             MsgBox("You haven't entered your email password to send the email." + vbCr + "This will be the password associated with your email account.")
             For Each myform As Object In Application.OpenForms
-                If (myform.ToString.Contains("Cradentials").ToString()) Then
+                If myform.ToString.Contains("Cradentials") Then
                     forms = 1
                 End If
             Next
@@ -207,7 +207,7 @@ Partial Public Class Form1
         ElseIf srvrhstTextBox.Text = "" Then
             MsgBox("You haven't entered your email smtp server host to send the email." + vbCr + "This will be the outbound email server associated with your email account.")
             For Each myform As Object In Application.OpenForms
-                If (myform.ToString.Contains("Cradentials").ToString()) Then
+                If myform.ToString.Contains("Cradentials") Then
                     forms = 1
                 End If
             Next
@@ -218,7 +218,7 @@ Partial Public Class Form1
         ElseIf sndrTextBox.Text = "" Then
             MsgBox("You haven't entered your email address to send the email." + vbCr + "Go to settings and set the sender email to your email address.")
             For Each myform As Object In Application.OpenForms
-                If (myform.ToString.Contains("Cradentials").ToString()) Then
+                If myform.ToString.Contains("Cradentials") Then
                     forms = 1
                 End If
             Next
@@ -228,8 +228,8 @@ Partial Public Class Form1
             End If
         ElseIf RecipientTextBox.Text = "" Then
             MsgBox("You haven't entered the Recipient email address!", MsgBoxStyle.Exclamation)
-            For Each myformm As Object In Application.OpenForms
-                If (myformm.ToString.Contains("Cradentials").ToString()) Then
+            For Each myform As Object In Application.OpenForms
+                If myform.ToString.Contains("Cradentials") Then
                     forms = 1
                 End If
             Next
@@ -242,17 +242,14 @@ Partial Public Class Form1
                 Dim mail As New MailMessage()
 
                 SmtpServer.UseDefaultCredentials = False
-                SmtpServer.Credentials = New Net.NetworkCredential(Trim(usrTextBox.Text.ToString), Trim(psswrdTextBox.Text))
+                SmtpServer.Credentials = New Net.NetworkCredential(Trim(usrTextBox.Text), Trim(psswrdTextBox.Text))
                 SmtpServer.Port = 587
                 SmtpServer.EnableSsl = True
-                SmtpServer.Host = srvrhstTextBox.Text.ToString
-                mail = New MailMessage()
-                mail.From = New MailAddress(sndrTextBox.Text.ToString)
-                mail.To.Add(RecipientTextBox.Text.ToString)
+                SmtpServer.Host = srvrhstTextBox.Text
+                mail.From = New MailAddress(sndrTextBox.Text)
+                mail.To.Add(RecipientTextBox.Text)
                 mail.Subject = "Clip Reader Appointment Reminder"
-                Dim content As String = Clipboard.GetText
-
-                mail.Body = content
+                mail.Body = Clipboard.GetText
 
                 mail.IsBodyHtml = False
 
@@ -262,7 +259,7 @@ Partial Public Class Form1
                 Exit Sub
             End Try
             Application.DoEvents()
-            MsgBox("Mail Sent to:" + vbCr + RecipientTextBox.Text.ToString)
+            MsgBox("Mail Sent to:" + vbCr + RecipientTextBox.Text)
         End If
 
     End Sub
@@ -309,7 +306,7 @@ Partial Public Class Form1
 
         Dim ps As Process() = Process.GetProcesses()
         For Each p As Process In ps
-            If p.ProcessName = "Repeater".ToString Then
+            If p.ProcessName = "Repeater" Then
                 MsgBox("Close repeat box to stop repeating", MsgBoxStyle.Information)
                 Exit Sub
 
@@ -528,7 +525,7 @@ errorhandler:
 
                 Shell("C:\Program Files\Mozilla Firefox\firefox.exe " + defaultbrowser, AppWinStyle.NormalFocus)
             Else
-                MsgBox("Internet Explorer not found!" + vbCr + "Please visit:" + defaultbrowser.ToString)
+                MsgBox("Internet Explorer not found!" + vbCr + "Please visit:" + defaultbrowser)
 
             End If
         Else
@@ -572,7 +569,7 @@ errorhandler:
     Sub stoprepeating()
         Dim ps As Process() = Process.GetProcesses()
         For Each p As Process In ps
-            If p.ProcessName = "Repeater".ToString Then
+            If p.ProcessName = "Repeater" Then
                 p.Kill()
                 Exit Sub
 
@@ -681,7 +678,7 @@ errorhandler:
     Private Sub RepeatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepeatToolStripMenuItem.Click
         Dim ps As Process() = Process.GetProcesses()
         For Each p As Process In ps
-            If p.ProcessName = "Repeater".ToString Then
+            If p.ProcessName = "Repeater" Then
                 MsgBox("Close repeat box to stop repeating", MsgBoxStyle.Information)
                 Exit Sub
 
@@ -720,36 +717,27 @@ errorhandler:
 
     Private Sub txtLode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLode.TextChanged
         'Reverse the lode
-        Dim wLomd As String = txtLode.Text
-        Dim wLUm As Integer = CInt(wLomd)
-        Select Case wLUm
+        Select Case CInt(txtLode.Text)
             Case 4
                 voicebox.Enabled = True
                 lodeTimer.Stop()
                 lodeTimer.Enabled = False
 
                 CheckBox1.CheckState = Windows.Forms.CheckState.Unchecked
-                txtLode.Text = "0".ToString
+                txtLode.Text = "0"
 
         End Select
 
     End Sub
 
     Private Sub lodeTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lodeTimer.Tick
-        Dim rLomd As String = txtLode.Text
-        Dim rLUm As Integer = CInt(rLomd)
-        Dim addoneb As Integer = rLUm + 1
-        txtLode.Text = addoneb
+        txtLode.Text = CInt(txtLode.Text) + 1
 
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         PstMowseMenu.Enabled = True
-        Dim rclpd As String
-        Dim ttChars As Integer
-        rclpd = Clipboard.GetText
-        ttChars = Len(rclpd)
-        If ttChars = 0 Then
+        If Len(Clipboard.GetText) = 0 Then
             PstMowseMenu.Enabled = False
         End If
 
@@ -757,12 +745,7 @@ errorhandler:
 
     Private Sub DskMainMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DskMainMenuItem.Click
         PstToolStripMenuItem.Enabled = True
-        Dim rclpd As String
-        Dim ttChars As Integer
-        rclpd = Clipboard.GetText
-        ttChars = Len(rclpd)
-        If ttChars = 0 Then
-            PstToolStripMenuItem.Enabled = False
+        If Len(Clipboard.GetText) = 0 Then
             PstToolStripMenuItem.Enabled = False
         End If
 
