@@ -22,7 +22,7 @@ Partial Public Class Form1
             Try
                 Clipboard.SetText(Me.dsktpTextBox.SelectedText)
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
         End If
 
@@ -35,7 +35,7 @@ Partial Public Class Form1
             Try
                 Clipboard.SetText(Me.dsktpTextBox.SelectedText)
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -44,7 +44,7 @@ Partial Public Class Form1
 
         ' The clipboard is read before the dialog opens, so the saved text is what was copied when
         ' the item was clicked.
-        Dim poopyclipholder As String = Clipboard.GetText
+        Dim clipboardText As String = Clipboard.GetText
         Try
 
             Dim savefile As New System.Windows.Forms.SaveFileDialog
@@ -55,14 +55,12 @@ Partial Public Class Form1
 
             End With
             If (savefile.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
-                Dim path As String = System.IO.Path.GetDirectoryName(savefile.FileName)
-                Dim filename = System.IO.Path.GetFileName(savefile.FileName)
                 Dim writer As StreamWriter = New StreamWriter(savefile.FileName)
-                writer.Write(poopyclipholder)
+                writer.Write(clipboardText)
                 writer.Close()
             End If
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
         End Try
 
@@ -71,8 +69,8 @@ Partial Public Class Form1
     Private Sub plybktxtMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles plybktxtMenuItem.Click
         ' Directory.GetFiles throws if the folder does not exist. An empty folder shows the
         ' message instead of an empty dialog.
-        Dim jhgh As Array = Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.txt")
-        If jhgh.Length = 0 Then
+        Dim textFiles As Array = Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.txt")
+        If textFiles.Length = 0 Then
             MsgBox("No text files saved yet.", vbInformation)
         Else
             svdfileRichTextBox.Text = ""
@@ -92,8 +90,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub WavFileMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WavFileMenuItem.Click
-        Dim jhgh As Array = Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.wav")
-        If jhgh.Length = 0 Then
+        Dim soundFiles As Array = Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.wav")
+        If soundFiles.Length = 0 Then
             MsgBox("No text files saved yet.", vbInformation)
         Else
             svdfileRichTextBox.Text = ""
@@ -160,13 +158,10 @@ Partial Public Class Form1
     ''' </summary>
     Sub savVoic()
 
-        Dim nuvoice As String
-        Dim numVoice As Integer = Me.VoicesComboBox.SelectedIndex
-        nuvoice = numVoice.ToString
         Dim CUkey As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Clip Reader\\Voice", True)
         ' IF IT DOES NOT EXIST, THEN CREATE THE NEW SUBKEY
         If CUkey Is Nothing Then CUkey = Registry.CurrentUser.CreateSubKey("SOFTWARE\\Clip Reader\\Voice")
-        CUkey.SetValue("Selection", nuvoice)
+        CUkey.SetValue("Selection", Me.VoicesComboBox.SelectedIndex.ToString)
 
         CUkey.Close()
         MsgBox("Voice selection saved!", MsgBoxStyle.Exclamation)
@@ -177,12 +172,7 @@ Partial Public Class Form1
         ' Disabled during the prompt and enabled again by the Yes or No handler.
         Me.AutoStartMenuItem.Enabled = False
         Me.voicebox.Text = "Start Clip Reader with Windows?"
-        Dim promptautostor As String
-        Dim promptautostorcaption As String
-        promptautostor = "Start Clip Reader with Windows?"
-        promptautostorcaption = "Start with Windows?"
-        Dim enablestartree = MsgBoxStyle.YesNo
-        Dim ans As MsgBoxResult = MsgBox(promptautostor, enablestartree, promptautostorcaption)
+        Dim ans As MsgBoxResult = MsgBox("Start Clip Reader with Windows?", MsgBoxStyle.YesNo, "Start with Windows?")
         If ans = MsgBoxResult.Yes Then
             Windowsstart()
         ElseIf ans = MsgBoxResult.No Then
@@ -240,38 +230,33 @@ Partial Public Class Form1
             End While
             sr.Close()
 
-            Dim datensent As String
+            Dim appointment As String
 
-            For Each datensent In chkappntmntsListBox.Items
+            For Each appointment In chkappntmntsListBox.Items
 
-                Dim schedule As String = datensent
                 ' The date part is taken to end at the last space within the first 23 characters.
                 ' If that space is at position 20, the first 20 characters are the date and the
                 ' remaining Len - 20 characters are the title.
-                Dim leftpart As String = Strings.Left(schedule, 23)
-                Dim rgtscheduletitle As Integer = InStrRev(leftpart, " ")
-                Dim date_find As String = Strings.Left(datensent, rgtscheduletitle)
+                Dim leftpart As String = Strings.Left(appointment, 23)
+                Dim dateend As Integer = InStrRev(leftpart, " ")
+                Dim date_find As String = Strings.Left(appointment, dateend)
 
-                date_find = Trim(date_find).ToString
+                date_find = Trim(date_find)
                 ' The comparison is an exact string match against the current time in the current
                 ' culture's format, seconds included. A line fires only on a tick that falls in
                 ' that same second, and only when the file uses the same format.
-                Dim datecheck As String = DateTime.Now.ToString
-                ' if date_find equals datecheck then
-                If (date_find.ToString = datecheck.ToString) Then
+                If date_find = DateTime.Now.ToString Then
 
-                    Dim poo As Integer = Len(datensent)
-                    poo = poo - rgtscheduletitle
-                    Dim pooz As String = Strings.Right(datensent, poo)
+                    Dim title As String = Strings.Right(appointment, Len(appointment) - dateend)
                     ' Both timers are stopped while the reminder box is open, so no further ticks
                     ' run and repeat the alert before it is dismissed.
                     Me.readTimer.Stop()
                     Me.remindTimer.Stop()
                     Me.remindTimer.Enabled = False
                     Me.readTimer.Enabled = False
-                    Me.voicebox.Text = pooz.ToString
-                    Clipboard.SetText(datensent.ToString)
-                    MsgBox(pooz.ToString, vbInformation, "Appointment Reminder")
+                    Me.voicebox.Text = title
+                    Clipboard.SetText(appointment)
+                    MsgBox(title, vbInformation, "Appointment Reminder")
                     getEmailAlert()
 
                     ' Both timers are started again once the alert and the email step return.
@@ -280,7 +265,7 @@ Partial Public Class Form1
                     Me.readTimer.Start()
                     Me.remindTimer.Start()
                 End If
-            Next datensent
+            Next appointment
 
         End If
     End Sub
@@ -320,14 +305,10 @@ Partial Public Class Form1
             Dim voice As New SpVoice
             ' declare voice as the SpeechLib.SpVoice
             Dim voicetoken As SpObjectToken
-            Dim gotvoice As String
-            Dim selectedvoice As String
             For Each voicetoken In voice.GetVoices
-                gotvoice = voicetoken.GetDescription.ToString
-                selectedvoice = Me.VoicesComboBox.SelectedItem.ToString
                 ' A voice matches when the combo box text contains the voice's description. Every
                 ' matching voice writes to the same work file.
-                If Me.VoicesComboBox.SelectedItem.ToString.Contains(gotvoice).ToString = True Then
+                If Me.VoicesComboBox.SelectedItem.ToString.Contains(voicetoken.GetDescription) Then
                     Dim voicestream As New SpFileStream
                     ' to save as wav file 
                     voicestream.Open("C:\Program Files\Clip Reader\Bookmarks\Desktop.wav", SpeechLib.SpeechStreamFileMode.SSFMCreateForWrite, False)
@@ -336,11 +317,10 @@ Partial Public Class Form1
                     voice.Voice = voicetoken
                     ' The track bar is shifted down by 5 so its middle maps to SAPI's normal rate
                     ' of 0. A value of 8 gives rate 3, and 2 gives rate -3.
-                    Dim talkrate As Integer = (Me.TrackBar1.Value - 5)
-                    voice.Rate = talkrate
+                    voice.Rate = Me.TrackBar1.Value - 5
                     ' With default flags, Speak returns only after the whole text has been
                     ' rendered into the file stream.
-                    voice.Speak(My.Computer.Clipboard.GetText.ToString)
+                    voice.Speak(My.Computer.Clipboard.GetText)
                     voice.WaitUntilDone(1)
                     ' The stream is closed before the copy below, so the file is complete on disk.
                     voicestream.Close()
@@ -352,30 +332,30 @@ Partial Public Class Form1
 
 
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
             Exit Sub
         End Try
         ' Reached only when the recording raised no error.
         Try
             Dim savefile As New System.Windows.Forms.SaveFileDialog
-            Dim username As String
-            Dim musername As String
+            Dim folder As String
+            Dim filename As String
             With savefile
                 .InitialDirectory = "C:\Program Files\Clip Reader\Files"
                 .Filter = "Sound files(*.wav)|*.wav"
 
             End With
             If (savefile.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
-                username = System.IO.Path.GetDirectoryName(savefile.FileName)
-                musername = System.IO.Path.GetFileName(savefile.FileName)
+                folder = System.IO.Path.GetDirectoryName(savefile.FileName)
+                filename = System.IO.Path.GetFileName(savefile.FileName)
 
-                FileCopy("C:\Program Files\Clip Reader\Bookmarks\Desktop.wav", username & "\" & musername)
+                FileCopy("C:\Program Files\Clip Reader\Bookmarks\Desktop.wav", folder & "\" & filename)
                 MsgBox("File saved to folder.")
 
             End If
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
         End Try
         Exit Sub
@@ -389,10 +369,10 @@ Partial Public Class Form1
     Private Sub RcrdCombo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RcrdCombo.TextChanged
         ' "On" disables recording and "Off" enables it. Any other text leaves the menu item as it
         ' is.
-        If Me.RcrdCombo.Text.ToString = "On".ToString Then
+        If Me.RcrdCombo.Text = "On" Then
             RecordToolStripMenuItem.Enabled = False
         End If
-        If Me.RcrdCombo.Text.ToString = "Off".ToString Then
+        If Me.RcrdCombo.Text = "Off" Then
             RecordToolStripMenuItem.Enabled = True
         End If
 
@@ -413,12 +393,9 @@ Partial Public Class Form1
         ' While the text area is hidden, printing first offers to show it. If the clipboard has
         ' text, it then offers to paste and stops there, so the user can review before printing.
         If Me.dsktpTextBox.Visible = False Then
-            Dim msg As String = "First you must open the desktop text area and paste text inside" & Chr(13) & "of the textbox area first to begin creating a printable document." & Chr(13) & "Would you like the desktop text area opened for you?"
+            Dim msg As String = "First you must open the desktop text area and paste text inside" & vbCr & "of the textbox area first to begin creating a printable document." & vbCr & "Would you like the desktop text area opened for you?"
             Dim title As String = "Open desktop text area?"
-            Dim style As MsgBoxStyle
-            Dim response As MsgBoxResult
-            style = MsgBoxStyle.YesNo
-            response = MsgBox(msg, style, title)
+            Dim response As MsgBoxResult = MsgBox(msg, MsgBoxStyle.YesNo, title)
             If response = MsgBoxResult.Yes Then
                 Me.ShwToolStripMenuItem.PerformClick()
 
@@ -446,12 +423,9 @@ Partial Public Class Form1
     End Sub
 
     Sub pastequery()
-        Dim msg As String = "Their appears to be text currently copied to the clipboard." & Chr(13) & "Would you like it copied to the desktop text area for you?"
+        Dim msg As String = "Their appears to be text currently copied to the clipboard." & vbCr & "Would you like it copied to the desktop text area for you?"
         Dim title As String = "Paste current clipboard text?"
-        Dim style As MsgBoxStyle
-        Dim response As MsgBoxResult
-        style = MsgBoxStyle.YesNo
-        response = MsgBox(msg, style, title)
+        Dim response As MsgBoxResult = MsgBox(msg, MsgBoxStyle.YesNo, title)
         If response = MsgBoxResult.Yes Then
             If Not Clipboard.GetText = "" Then
                 dsktpTextBox.Text = ""
@@ -469,7 +443,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub ReadDocument()
         Dim printfilepath As String = Path.Combine(Path.GetTempPath(), "print.txt")
-        Me.dsktpTextBox.SaveFile(printfilepath.ToString, RichTextBoxStreamType.PlainText)
+        Me.dsktpTextBox.SaveFile(printfilepath, RichTextBoxStreamType.PlainText)
 
         PrintDocument1.DocumentName = "print.txt"
 
@@ -598,7 +572,7 @@ Partial Public Class Form1
                 Me.voicebox.Text = "opening one drive online"
                 Shell("C:\Program Files\Mozilla Firefox\firefox.exe " & fcpg, AppWinStyle.NormalFocus)
             Else
-                MsgBox("Internet Explorer not found!" & Chr(13) & "Please visit:" & fcpg.ToString)
+                MsgBox("Internet Explorer not found!" & vbCr & "Please visit:" & fcpg)
             End If
         Else
             Shell("C:\Program Files\Internet Explorer\iexplore.exe " & fcpg, AppWinStyle.NormalFocus)
