@@ -36,30 +36,21 @@ Public Class ebookreader
         'Read the text box contents - fast speed via COM object using enumeration
         Dim vc As New SpeechLib.SpVoice
         'Set it to the first voice in the list - get enumerator to read it
-        Dim z As SpeechLib.SpObjectToken
-
-        Dim voices_str As String
-        Dim vce_orig As String
-
-        Dim val As Integer
+        Dim voice As SpeechLib.SpObjectToken
 
         ' Every token whose description occurs inside the selected name speaks the text. The loop
         ' does not stop at the first match, so each such token speaks in turn.
-        For Each z In vc.GetVoices
-            voices_str = z.GetDescription.ToString
-            vce_orig = VoicesComboBox.SelectedItem.ToString
-
-            If VoicesComboBox.SelectedItem.ToString.Contains(voices_str).ToString = True Then
-                vc.Voice = z
+        For Each voice In vc.GetVoices
+            If VoicesComboBox.SelectedItem.ToString.Contains(voice.GetDescription) Then
+                vc.Voice = voice
                 ' The trackbar keeps its default range of 0 to 10, so subtracting 5 gives a SAPI
                 ' rate of -5 to +5. Value 5 speaks at rate 0, value 8 at rate 3 and value 0 at
                 ' rate -5.
-                val = (TrackBar1.Value - 5)
-                vc.Rate = val
+                vc.Rate = TrackBar1.Value - 5
                 ' Without the async flag, Speak returns only after speaking ends, and the form
                 ' does not respond meanwhile. The purge flag first drops anything still queued on
                 ' this voice object.
-                vc.Speak(voicebox.Text.ToString, SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+                vc.Speak(voicebox.Text, SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
                 ' Waits at most one millisecond.
                 vc.WaitUntilDone(1) 'avoid thread crash!
             End If
@@ -128,23 +119,23 @@ Public Class ebookreader
         'Read all installed voices into the combobox
         'Read the voices via COM object using enumeration
         Dim vc As New SpeechLib.SpVoice
-        Dim z As SpeechLib.SpObjectToken
+        Dim voice As SpeechLib.SpObjectToken
 
 
-        For Each z In vc.GetVoices
+        For Each voice In vc.GetVoices
             ' The tests use Contains and are case-sensitive, so a description holding any of these
             ' words anywhere is skipped.
-            If z.GetDescription.ToString.Contains("Sample".ToString) Then
+            If voice.GetDescription.Contains("Sample") Then
                 Continue For
-            ElseIf z.GetDescription.ToString.Contains("Chinese".ToString) Then
+            ElseIf voice.GetDescription.Contains("Chinese") Then
                 Continue For
-            ElseIf z.GetDescription.ToString.Contains("Mike".ToString) Then
+            ElseIf voice.GetDescription.Contains("Mike") Then
                 Continue For
-            ElseIf z.GetDescription.ToString.Contains("Mary".ToString) Then
+            ElseIf voice.GetDescription.Contains("Mary") Then
                 'interfering with speech play loaded in browser
                 Continue For
             Else
-                VoicesComboBox.Items.Add(z.GetDescription.ToString)
+                VoicesComboBox.Items.Add(voice.GetDescription)
             End If
         Next
         ' Drops this method's reference to the voice object.
@@ -168,9 +159,7 @@ Public Class ebookreader
         varbrwse.InitialDirectory = "C:\Program Files\Clip Reader\Files"
         If varbrwse.ShowDialog() = DialogResult.OK Then
             'Get the name of the file to open then load it!
-            Dim bookloc As String
-            bookloc = varbrwse.FileName
-            booklocTextBox.Text = bookloc.ToString
+            booklocTextBox.Text = varbrwse.FileName
         End If
         lodeButton.PerformClick()
     End Sub
@@ -194,19 +183,16 @@ Public Class ebookreader
         End If
 
         REM Also check that the file exists before trying to load it
-        If Not File.Exists(booklocTextBox.Text.ToString) Then
+        If Not File.Exists(booklocTextBox.Text) Then
             MsgBox("Filename entered doesn't exist!", _
                    MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Clip Reader message")
             Exit Sub
         End If
 
         REM otherwise just read in the file and load it.
-        Dim stampstring As String
-        stampstring = booklocTextBox.Text.ToString()
-        Dim bookstrng As String
-        bookstrng = ""
+        Dim bookpath As String = booklocTextBox.Text
         'open file in read mode
-        Dim booksRead As New StreamReader(stampstring.ToString)
+        Dim booksRead As New StreamReader(bookpath)
 
         ' Cleared so a second load does not append to the previous book's lines.
         ListBox1.Items.Clear()
@@ -216,11 +202,6 @@ Public Class ebookreader
             'see if the end of the book is reached
             booklinewords = booksRead.ReadLine
             ' Blank lines never reach the list, so they do not appear in Temp.txt either.
-            If booklinewords <> "" Then
-                'if a line is not blank instant read to the end of the line
-                bookstrng = Regex.Replace(booklinewords, "[^\w\\-]", "")
-            End If
-
             If booklinewords <> "" Then
                 ListBox1.Items.Add(booklinewords)
             End If
@@ -235,7 +216,7 @@ Public Class ebookreader
         pagestre = "C:\Program Files\Clip Reader\Bookmarks\Temp.txt"
 
         'book stream writer
-        Dim pageswriter As New StreamWriter(pagestre.ToString)
+        Dim pageswriter As New StreamWriter(pagestre)
 
         'the object and length of the list item for each entry in the list box
         Dim llis As Object
@@ -1763,20 +1744,20 @@ Public Class ebookreader
             ' run of text. strtreading relies on this, because a stamp ends at the first space
             ' after it. Example: the lines "Intro", "1", "Alpha", "2", "Beta" are written as
             ' "Intro  Page1  Alpha  Page2  Beta  ".
-            pageswriter.Write(llis.ToString & " ".ToString & " ")
+            pageswriter.Write(llis.ToString & " " & " ")
 
         Next
         ' The writer must be closed before the same file is loaded below.
         pageswriter.Close()
         ' The book box gets the original file, not the stamped text, so speaking all or a
         ' selection from it reads page numbers as bare numbers.
-        bookTextBox.LoadFile(stampstring.ToString(), RichTextBoxStreamType.PlainText)
+        bookTextBox.LoadFile(bookpath, RichTextBoxStreamType.PlainText)
 
         REM load the page stamped text for reading everything
         If rdevrythnCheckBox.CheckState = CheckState.Checked Then
             ' RichTextBox2 receives the stamped text here only when Read All is already checked at
             ' load time. When it is checked later, strtreading fills it.
-            RichTextBox2.LoadFile(pagestre.ToString(), RichTextBoxStreamType.PlainText)
+            RichTextBox2.LoadFile(pagestre, RichTextBoxStreamType.PlainText)
         Else
         End If
 
@@ -1793,7 +1774,7 @@ Public Class ebookreader
         Dim str As String
         ' For each line in the Textbox lines collection 
         For Each ln As String In bookTextBox.Lines
-            str = ln.ToString
+            str = ln
 
             ' If it's not a blank line, then... 
             If ln <> "" Then
@@ -1833,7 +1814,7 @@ Public Class ebookreader
         Dim finder As Integer
 
         For Each varline In bookTextBox.Lines
-            watcher = Len(varline.ToString)
+            watcher = Len(varline)
             finder = 0
             If varline.Contains(".") Then
 
@@ -1905,9 +1886,9 @@ Public Class ebookreader
         Dim strtpgval As Integer
         ' The text is converted to Integer implicitly. These lines sit outside the Try, so text
         ' that is not a whole number throws InvalidCastException here.
-        strtpgval = PgStrtComboBox.Text.ToString()
+        strtpgval = PgStrtComboBox.Text
         Dim stppgval As Integer
-        stppgval = PgeStpComboBox.Text.ToString()
+        stppgval = PgeStpComboBox.Text
 
         ' Compared as numbers, so "9" before "10" passes. Equal pages pass this test and are
         ' caught below.
@@ -1946,85 +1927,79 @@ Public Class ebookreader
             REM all page numbers follow the pattern Page1, Page2, Page3 ....
             Dim pagesread As New StreamReader("C:\Program Files\Clip Reader\Bookmarks\Temp.txt")
             ' Holds the stamps of the last book loaded, as written by lodeButton_Click.
-            Dim orignumb As String = pagesread.ReadToEnd()
+            Dim stamped As String = pagesread.ReadToEnd()
             pagesread.Close()
 
             ' A plain substring test: looking for "Page5" also succeeds on "Page50" or "Page500".
             ' The stand-alone checks further down tell these apart.
-            If Not orignumb.ToString().Contains("Page" & PgStrtComboBox.SelectedItem.ToString()) Then
+            If Not stamped.Contains("Page" & PgStrtComboBox.SelectedItem.ToString()) Then
                 MsgBox("Start page number " & PgStrtComboBox.SelectedItem.ToString() & " not found!",
                        MsgBoxStyle.Critical, "Clip Reader Message")
                 Exit Sub
             End If
 
-            If Not orignumb.ToString().Contains("Page" & PgeStpComboBox.SelectedItem.ToString()) Then
+            If Not stamped.Contains("Page" & PgeStpComboBox.SelectedItem.ToString()) Then
                 MsgBox("Stop page number " & PgeStpComboBox.SelectedItem.ToString() & " not found!",
                        MsgBoxStyle.Critical, "Clip Reader Message")
                 Exit Sub
             End If
 
             Try
-                Dim prtfrstpg As String
-                Dim tmpprtlstpg As String
-                Dim temppageval As Integer
-                Dim tmphldval As Integer
-                Dim prtlstpg As String
-                Dim varcutdwn As Integer
-                Dim varbfrfind As Integer
-                Dim tmppgeval As Integer
-                Dim tmphldval5 As Integer
-                Dim tmpPageEval2 As Integer
-                Dim endpg As String
-                Dim tmppgeval3 As String
-                Dim temppageval3 As Integer
-                Dim strtpg As String
-                Dim length As Integer = Len(orignumb.ToString())
+                Dim fromStop As String
+                Dim rangeLength As Integer
+                Dim stopTokenLength As Integer
+                Dim range As String
+                Dim charsBefore As Integer
+                Dim fromStartLength As Integer
+                Dim fromStopLength As Integer
+                Dim firstTokenLength As Integer
+                Dim stopPage As String
+                Dim stopStamp As String
+                Dim stopStampPos As Integer
+                Dim length As Integer = Len(stamped)
 
                 REM find the first instance of the start page number
-                varbfrfind = InStr(orignumb, "Page" & PgStrtComboBox.Text.ToString(), vbBinaryCompare)
+                charsBefore = InStr(stamped, "Page" & PgStrtComboBox.Text, vbBinaryCompare)
                 ' InStr is one-based, so subtracting 1 gives the number of characters before the
                 ' start stamp. A result of 0, meaning not found, was already excluded above.
-                varbfrfind = varbfrfind - 1
+                charsBefore = charsBefore - 1
 
-                REM page start and page end numbers to read
-                strtpg = PgStrtComboBox.Text.ToString()
-                endpg = PgeStpComboBox.Text.ToString()
+                REM page end number to read
+                stopPage = PgeStpComboBox.Text
 
                 REM cut away the text before the start page
-                tmppgeval = length - varbfrfind
+                fromStartLength = length - charsBefore
                 ' Keeps the text from the start stamp to the end. With "Intro  Page1  Alpha  Page2
                 ' Beta  " (34 characters) and page 1, the stamp is at 8 and 7 characters precede
                 ' it. That leaves the right 27 characters, "Page1  Alpha  Page2  Beta  ".
-                orignumb = Microsoft.VisualBasic.Right(orignumb, tmppgeval)
-                varcutdwn = Len(orignumb)
+                stamped = Microsoft.VisualBasic.Right(stamped, fromStartLength)
                 ' The position of the stop stamp within the trimmed text, minus 1, is the length
                 ' of the range to read. In the example "Page2" is at 15, giving 14. If the stop
                 ' stamp occurs only before the start stamp, this becomes -1 and Left throws, which
                 ' lands in the Catch below.
-                temppageval = InStr(orignumb, "Page" & endpg, vbBinaryCompare)
-                temppageval = temppageval - 1
+                rangeLength = InStr(stamped, "Page" & stopPage, vbBinaryCompare)
+                rangeLength = rangeLength - 1
 
                 REM length of the page stamps: "Page" plus the number
-                Dim varendcut2 As Integer
+                Dim stopStampLength As Integer
                 ' "Page" is 4 characters, so a stamp's length is the number's length plus 4: page
                 ' 1 gives 5, page 12 gives 6, page 123 gives 7.
-                Dim varsrtcut2 As Integer = Len(PgStrtComboBox.SelectedItem.ToString()) + 4
-                varendcut2 = Len(PgeStpComboBox.SelectedItem.ToString()) + 4
-                prtfrstpg = Microsoft.VisualBasic.Left(orignumb, varsrtcut2)
+                Dim startStampLength As Integer = Len(PgStrtComboBox.SelectedItem.ToString()) + 4
+                stopStampLength = Len(PgeStpComboBox.SelectedItem.ToString()) + 4
                 ' The range starts at the start stamp and stops just before the stop stamp. In the
                 ' example it is "Page1  Alpha  ".
-                prtlstpg = Microsoft.VisualBasic.Left(orignumb, temppageval)
+                range = Microsoft.VisualBasic.Left(stamped, rangeLength)
 
                 REM the start page stamp must stand alone before the first space
-                tmpPageEval2 = InStr(prtlstpg, " ", vbBinaryCompare)
-                tmpPageEval2 = tmpPageEval2 - 1
+                firstTokenLength = InStr(range, " ", vbBinaryCompare)
+                firstTokenLength = firstTokenLength - 1
 
                 ' The first token of the range must be exactly as long as the wanted stamp. When
                 ' the search hit a longer stamp, such as "Page50" while looking for page 5, the
                 ' first space comes one character later (6 against 5) and reading stops with this
                 ' message. In the example the first space of "Page1  Alpha  " is at 6, giving 5,
                 ' which matches.
-                If tmpPageEval2 <> varsrtcut2 Then
+                If firstTokenLength <> startStampLength Then
                     MsgBox("Start page number is missing from ebook!" & vbCr _
                            & "Add the number only on a line by" & vbCr _
                            & "itself to replace missing page number.")
@@ -2032,19 +2007,19 @@ Public Class ebookreader
                 End If
 
                 REM the stop page stamp must stand alone before the next space
-                tmppgeval3 = "Page" & PgeStpComboBox.SelectedItem.ToString()
+                stopStamp = "Page" & PgeStpComboBox.SelectedItem.ToString()
                 ' Searched in the trimmed text, so it finds the same stop stamp as above.
-                temppageval3 = InStr(orignumb.ToString(), tmppgeval3, vbBinaryCompare)
+                stopStampPos = InStr(stamped, stopStamp, vbBinaryCompare)
                 ' Length from the stop stamp to the end. In the example 27 - 15 + 1 = 13, leaving
                 ' "Page2  Beta  ". Its first space at 6 gives 5, the length of "Page2".
-                tmphldval5 = Len(orignumb) - temppageval3 + 1
-                tmpprtlstpg = Microsoft.VisualBasic.Right(orignumb, tmphldval5)
-                tmphldval = InStr(tmpprtlstpg, " ", vbBinaryCompare)
-                tmphldval = tmphldval - 1
+                fromStopLength = Len(stamped) - stopStampPos + 1
+                fromStop = Microsoft.VisualBasic.Right(stamped, fromStopLength)
+                stopTokenLength = InStr(fromStop, " ", vbBinaryCompare)
+                stopTokenLength = stopTokenLength - 1
 
                 ' The same stand-alone test for the stop stamp, for example rejecting "Page20"
                 ' when page 2 was asked for.
-                If tmphldval <> varendcut2 Then
+                If stopTokenLength <> stopStampLength Then
                     MsgBox("Stop page number is missing from ebook!" & vbCr _
                            & "Add the number only on a line by" & vbCr _
                            & "itself to replace missing page number.")
@@ -2052,7 +2027,7 @@ Public Class ebookreader
                 End If
 
                 REM speak the text from the start page up to the stop page
-                RichTextBox2.Text = prtlstpg
+                RichTextBox2.Text = range
                 ' The range goes into the hidden box rather than voicebox, so voicebox_TextChanged
                 ' does not also speak it aloud. wavflemakr renders this box to the wave file.
                 hiddnvoiceboxTextBox.Text = RichTextBox2.Text
@@ -2061,7 +2036,7 @@ Public Class ebookreader
             Catch ex As Exception
                 ' Err.Description carries the message of the exception just caught, such as the
                 ' one Left raises for a negative length.
-                MsgBox(Err.Description.ToString(), , "Clip Reader Message")
+                MsgBox(Err.Description, , "Clip Reader Message")
             Finally
 
             End Try
@@ -2092,42 +2067,33 @@ Public Class ebookreader
         'Read the text box contents - fast speed via COM object using enumeration
         Dim vc As New SpeechLib.SpVoice
         'Set it to the first voice in the list - get enumerator to read it
-        Dim z As SpeechLib.SpObjectToken
+        Dim voice As SpeechLib.SpObjectToken
 
-        Dim voices_str As String
-        Dim vce_orig As String
-
-        Dim ss As SpeechLib.SpFileStream
+        Dim wavstream As SpeechLib.SpFileStream
 
         '    Set filestream for wavefile output
-        Dim wav As Integer
-
-        For Each z In vc.GetVoices
-            voices_str = z.GetDescription.ToString
-            vce_orig = VoicesComboBox.SelectedItem.ToString
-
+        For Each voice In vc.GetVoices
             ' Each matching token opens the file again in create mode, so the last matching voice
             ' is the one left in the file.
-            If VoicesComboBox.SelectedItem.ToString.Contains(voices_str).ToString = True Then
+            If VoicesComboBox.SelectedItem.ToString.Contains(voice.GetDescription) Then
 
-                ss = New SpeechLib.SpFileStream
+                wavstream = New SpeechLib.SpFileStream
                 ' Create-for-write mode replaces any existing Temp.wav.
-                ss.Open("C:\Program Files\Clip Reader\Bookmarks\Temp.wav", SpeechStreamFileMode.SSFMCreateForWrite, False)
+                wavstream.Open("C:\Program Files\Clip Reader\Bookmarks\Temp.wav", SpeechStreamFileMode.SSFMCreateForWrite, False)
                 ' The output stream is attached before Speak, so the audio goes to the file
                 ' instead of the speakers.
-                vc.AudioOutputStream = ss
-                vc.Voice = z
+                vc.AudioOutputStream = wavstream
+                vc.Voice = voice
                 ' The same mapping as the spoken path: trackbar 0 to 10 gives rate -5 to +5.
-                wav = (Me.TrackBar1.Value - 5)
-                vc.Rate = wav
+                vc.Rate = Me.TrackBar1.Value - 5
                 ' Speak with the default flags is synchronous, so the whole range is in the file
                 ' when it returns.
-                vc.Speak(hiddnvoiceboxTextBox.Text.ToString, SpeechVoiceSpeakFlags.SVSFDefault) 'Instructions for speaking at varying rates
+                vc.Speak(hiddnvoiceboxTextBox.Text, SpeechVoiceSpeakFlags.SVSFDefault) 'Instructions for speaking at varying rates
 
                 vc.WaitUntilDone(1) 'avoid crash!
                 ' Closing releases the file so the player started below can open it.
-                ss.Close()
-                ss = Nothing
+                wavstream.Close()
+                wavstream = Nothing
 
             End If
         Next
@@ -2145,11 +2111,10 @@ Public Class ebookreader
         End If
         ' Process.Start with a file name opens it with the program registered for .wav files. The
         ' returned process is not used.
-        If File.Exists(filewav.ToString) Then
+        If File.Exists(filewav) Then
 
-            Dim playback As Process
             REM play the wave file if it exists
-            playback = Process.Start(filewav)
+            Process.Start(filewav)
         End If
 
     End Sub
@@ -2159,12 +2124,12 @@ Public Class ebookreader
     ''' speaks RichTextBox2 from this hidden form.
     ''' </summary>
     Public Async Sub nwfrmlaunch()
-        Dim TestForm2 As New ebookreader()
-        TestForm2.Show()
+        Dim newReader As New ebookreader()
+        newReader.Show()
 
         ' The path is copied after Show, so the new window's Load has already run. The book is not
         ' loaded there until its Load button is pressed.
-        TestForm2.booklocTextBox.Text = booklocTextBox.Text
+        newReader.booklocTextBox.Text = booklocTextBox.Text
         'then copy the text to the speech string
         Me.Visible = False
         ' Waits 15000 ms without blocking the calling thread, so both windows keep processing
@@ -2214,9 +2179,9 @@ Public Class ebookreader
         For Each varline2 In bookTextBox.Lines
             textindex = ""
             'cuts the spaces from both ends of the string
-            textindex = Trim(varline2).ToString
+            textindex = Trim(varline2)
 
-            If textindex.ToString = PgeStpComboBox.Text.ToString() Then
+            If textindex = PgeStpComboBox.Text Then
                 'if the line is the stop page number then stop copy and exit sub
                 Exit Sub
             Else
@@ -2242,9 +2207,7 @@ Public Class ebookreader
         varbrwse.InitialDirectory = "C:\Program Files\Clip Reader\Files"
         If varbrwse.ShowDialog() = DialogResult.OK Then
             'Get the name of the file to open
-            Dim bookloc As String
-            bookloc = varbrwse.FileName
-            booklocTextBox.Text = bookloc.ToString
+            booklocTextBox.Text = varbrwse.FileName
         End If
     End Sub
 
@@ -2281,13 +2244,13 @@ Public Class ebookreader
         Try
 
             Dim strfname As String
-            strfname = booklocTextBox.Text.ToString()
+            strfname = booklocTextBox.Text
             Dim strlen As Integer
             Dim slshPos As Integer
             Dim take As String
             Dim lenpg As Integer
             Dim takepges As String
-            strlen = Len(strfname.ToString())
+            strlen = Len(strfname)
             ' InStrRev returns 0 when the path has no backslash or slash, and then the whole path
             ' is used as the name.
             slshPos = Math.Max(InStrRev(strfname, "\"), InStrRev(strfname, "/")) 'Find position of last slash
@@ -2303,11 +2266,11 @@ Public Class ebookreader
             takepges = Microsoft.VisualBasic.Strings.Left(take, lenpg)
             ' Overwrites an existing bookmark for the same book name. A missing Bookmarks folder
             ' ends in the Catch below.
-            Dim varbookwrite As New StreamWriter("C:\Program Files\Clip Reader\Bookmarks\".ToString _
-                                     + takepges.ToString() + "log")
+            Dim varbookwrite As New StreamWriter("C:\Program Files\Clip Reader\Bookmarks\" _
+                                     + takepges + "log")
 
-            varbookwrite.Write(strfname.ToString() + vbCrLf)
-            varbookwrite.Write(PgeStpComboBox.Text.ToString())
+            varbookwrite.Write(strfname + vbCrLf)
+            varbookwrite.Write(PgeStpComboBox.Text)
 
             varbookwrite.Close()
             Dim lenback As Integer
@@ -2317,9 +2280,9 @@ Public Class ebookreader
             lenback = lenback - 4
             takeback = Microsoft.VisualBasic.Strings.Left(take, lenback)
 
-            MsgBox("Bookmark saved for: " & takeback, , Nothing).ToString()
+            MsgBox("Bookmark saved for: " & takeback, , Nothing)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, , Nothing)
+            MsgBox(ex.Message, , Nothing)
 
         Finally
 
@@ -2339,16 +2302,14 @@ Public Class ebookreader
         varbrwse2.FileName = ""
         varbrwse2.InitialDirectory = "C:\Program Files\Clip Reader\Bookmarks"
         If varbrwse2.ShowDialog() = DialogResult.OK Then
-            Dim varFileToLoad As String
-            varFileToLoad = varbrwse2.FileName
-            Dim readbootmark As New StreamReader(varFileToLoad.ToString)
+            Dim readbookmark As New StreamReader(varbrwse2.FileName)
             Dim varbkmarkreadin As Integer
             ' Both lines must exist. ReadLine returns Nothing at the end of the file, ToString on
             ' it throws, and no Try surrounds this.
-            booklocTextBox.Text = readbootmark.ReadLine.ToString()
+            booklocTextBox.Text = readbookmark.ReadLine.ToString()
             ' Converted to Integer implicitly, so the second line must be a whole number.
-            varbkmarkreadin = readbootmark.ReadLine.ToString()
-            readbootmark.Close()
+            varbkmarkreadin = readbookmark.ReadLine.ToString()
+            readbookmark.Close()
             ' Page n stands at list index n - 1 (see lodestrtcombo), so the page must lie in 1 to
             ' 500 or the assignment throws. Setting it raises PgStrtComboBox_TextChanged, so the
             ' five-page limit for unpaid copies applies here as well.
@@ -2441,7 +2402,7 @@ Public Class ebookreader
             ' Clearing first makes the next assignment a change even when the same text was spoken
             ' last, so TextChanged fires again.
             voicebox.Text = ""
-            voicebox.Text = bookTextBox.Text.ToString
+            voicebox.Text = bookTextBox.Text
         End If
 
     End Sub
@@ -2545,7 +2506,7 @@ Public Class ebookreader
         Dim win1 As Object
         ' A copy is walked, since closing a form takes it out of OpenForms.
         For Each win1 In Application.OpenForms.Cast(Of Form)().ToArray()
-            If win1.ToString.Contains("ebookreader").ToString = True Then
+            If win1.ToString.Contains("ebookreader") Then
                 win1.close()
             End If
         Next win1
@@ -2584,7 +2545,7 @@ Public Class ebookreader
 
 
         Catch ex As Exception
-            MsgBox(Err.Description.ToString(), , Nothing)
+            MsgBox(Err.Description, , Nothing)
             Err.Clear()
 
         End Try
