@@ -7,13 +7,11 @@ Public Class xtractit
 
         Web1.Navigate(webgoBox.Text)
 
-        Dim i As Integer
         Dim ie As SHDocVw.InternetExplorer
         Dim shw As SHDocVw.ShellWindows
         shw = New SHDocVw.ShellWindows
-        i = 0
         For Each ie In shw
-            If Strings.Left(ie.LocationURL, 4).ToString = "http".ToString Then
+            If Strings.Left(ie.LocationURL, 4) = "http" Then
                 ie.Navigate(webgoBox.Text)
             End If
         Next
@@ -65,16 +63,16 @@ Public Class xtractit
         Dim voice As SpeechLib.SpObjectToken
 
         For Each voice In spVoice.GetVoices()
-            If voice.GetDescription.ToString.Contains("Sample".ToString) Then
-            ElseIf voice.GetDescription.ToString.Contains("Chinese".ToString) Then
+            If voice.GetDescription.Contains("Sample") Then
+            ElseIf voice.GetDescription.Contains("Chinese") Then
                 Continue For
-            ElseIf voice.GetDescription.ToString.Contains("Mike".ToString) Then
+            ElseIf voice.GetDescription.Contains("Mike") Then
                 Continue For
-            ElseIf voice.GetDescription.ToString.Contains("Mary".ToString) Then
+            ElseIf voice.GetDescription.Contains("Mary") Then
                 Continue For
             Else
 
-                VoicesComboBox.Items.Add(voice.GetDescription.ToString)
+                VoicesComboBox.Items.Add(voice.GetDescription)
 
             End If
         Next
@@ -117,7 +115,7 @@ Public Class xtractit
             DisplayText()
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             Err.Clear()
         End Try
 
@@ -136,9 +134,7 @@ Public Class xtractit
 
                 ' OuterText is the rendered text without tags. Web1.Document is Nothing before any
                 ' page loads, and the exception lands in the Catch below.
-                Dim lastHtml As String = Web1.Document.Body.OuterText.ToString
-
-                RichTextBox1.Text = lastHtml.ToString
+                RichTextBox1.Text = Web1.Document.Body.OuterText.ToString
 
             End If
 
@@ -150,94 +146,92 @@ Public Class xtractit
 
                 exclude = False
 
-                If txtline.ToString.Contains("()").ToString = True Then
+                If txtline.Contains("()") Then
                     exclude = True
                 End If
 
-                If txtline.ToString.Contains("}").ToString = True Then
+                If txtline.Contains("}") Then
                     exclude = True
                 End If
 
-                If txtline.ToString.Contains("{").ToString = True Then
+                If txtline.Contains("{") Then
                     exclude = True
                 End If
 
-                If txtline.ToString.Contains("<a>").ToString = True Then
+                If txtline.Contains("<a>") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("</a>").ToString = True Then
-                    exclude = True
-                End If
-
-                If txtline.ToString.Contains("<A>").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("</A>").ToString = True Then
+                If txtline.Contains("</a>") Then
                     exclude = True
                 End If
 
-                If txtline.ToString.Contains("<div").ToString = True Then
+                If txtline.Contains("<A>") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("</div>").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("<DIV").ToString = True Then
+                If txtline.Contains("</A>") Then
                     exclude = True
                 End If
 
-                If txtline.ToString.Contains("class=").ToString = True Then
+                If txtline.Contains("<div") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("document.write").ToString = True Then
+                If txtline.Contains("</div>") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("fadeIn").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("href=").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("|").ToString = True Then
+                If txtline.Contains("<DIV") Then
                     exclude = True
                 End If
 
-                If txtline.ToString.Contains("<SCRIPT").ToString = True Then
+                If txtline.Contains("class=") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("/SCRIPT").ToString = True Then
+                If txtline.Contains("document.write") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("</script").ToString = True Then
+                If txtline.Contains("fadeIn") Then
                     exclude = True
                 End If
-
-                If txtline.ToString.Contains("src").ToString = True Then
+                If txtline.Contains("href=") Then
                     exclude = True
                 End If
-                If txtline.ToString.Contains("SRC").ToString = True Then
-                    exclude = True
-                End If
-
-                If txtline.ToString.Contains("var").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("window.location").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("window.").ToString = True Then
-                    exclude = True
-                End If
-                If txtline.ToString.Contains("position:").ToString = True Then
+                If txtline.Contains("|") Then
                     exclude = True
                 End If
 
-                Dim count As Integer
-                count = Len(txtline)
+                If txtline.Contains("<SCRIPT") Then
+                    exclude = True
+                End If
+                If txtline.Contains("/SCRIPT") Then
+                    exclude = True
+                End If
+                If txtline.Contains("</script") Then
+                    exclude = True
+                End If
+
+                If txtline.Contains("src") Then
+                    exclude = True
+                End If
+                If txtline.Contains("SRC") Then
+                    exclude = True
+                End If
+
+                If txtline.Contains("var") Then
+                    exclude = True
+                End If
+                If txtline.Contains("window.location") Then
+                    exclude = True
+                End If
+                If txtline.Contains("window.") Then
+                    exclude = True
+                End If
+                If txtline.Contains("position:") Then
+                    exclude = True
+                End If
+
                 ' A line of exactly 75 characters is dropped and one of 76 is kept. Each kept line
                 ' gets a leading NewLine and a trailing vbCrLf, so kept lines end up separated by
                 ' a blank line.
-                If count > 75 And exclude = False Then
+                If Len(txtline) > 75 And exclude = False Then
                     dsktpTextBox.Text = dsktpTextBox.Text & System.Environment.NewLine & txtline & vbCrLf
 
                 End If
@@ -245,7 +239,7 @@ Public Class xtractit
             Next
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             Err.Clear()
 
         End Try
@@ -264,14 +258,14 @@ Public Class xtractit
         Dim name As String
         Dim i As Integer
         Dim winIE As SHDocVw.InternetExplorer
-        Dim bando As mshtml.IHTMLDocument2
-        Dim line As String
+        Dim ieDocument As mshtml.IHTMLDocument2
+        Dim url As String
         Dim shw As SHDocVw.ShellWindows
         shw = New SHDocVw.ShellWindows
         i = 0
         For Each winIE In shw
 
-            If webgoBox.Text.ToString = winIE.LocationURL Then
+            If webgoBox.Text = winIE.LocationURL Then
                 Exit Sub
             End If
 
@@ -282,14 +276,14 @@ Public Class xtractit
                 i = i + 1
 
                 ie = winIE.Application
-                bando = ie.Document
-                line = bando.url
+                ieDocument = ie.Document
+                url = ieDocument.url
                 ' Only the first window is mirrored; the later ones are quit below.
                 If i = 1 Then
                     currentIEBox.Text = ""
-                    currentIEBox.Text = line
+                    currentIEBox.Text = url
 
-                    If followCheckBox.CheckState = CheckState.Checked And webgoBox.Text.ToString <> winIE.LocationURL.ToString Then
+                    If followCheckBox.CheckState = CheckState.Checked And webgoBox.Text <> winIE.LocationURL Then
 
                         Web1.Navigate(winIE.LocationURL)
                         webgoBox.Text = winIE.LocationURL
@@ -315,31 +309,18 @@ Public Class xtractit
     ''' </summary>
     Private Sub lodeTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lodeTimer.Tick
 
-        Dim thingo As String
-        Dim thingi As Integer
-        Dim thinging As Integer
-
-        thingo = txtLode.Text
-        thingi = CInt(thingo)
-        thinging = thingi + 1
-        txtLode.Text = thinging
+        txtLode.Text = CInt(txtLode.Text) + 1
 
     End Sub
 
     Private Sub txtLode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLode.TextChanged
 
-        Dim thingo As String
-        Dim thingi As Integer
-
-        thingo = txtLode.Text
-        thingi = CInt(thingo)
-
         ' After seven ticks, about seven seconds, the timer stops. The reset to "0" re-enters this
         ' handler without effect. Until then readtxtTime_TextChanged ignores the clipboard.
-        If thingi = 7 Then
+        If CInt(txtLode.Text) = 7 Then
             lodeTimer.Stop()
             lodeTimer.Enabled = False
-            txtLode.Text = "0".ToString
+            txtLode.Text = "0"
         End If
 
     End Sub
@@ -433,8 +414,8 @@ Public Class xtractit
 
         Else
 
-            Dim betaField As New hidprntng
-            betaField.Show(Me)
+            Dim print As New hidprntng
+            print.Show(Me)
 
         End If
 
@@ -448,7 +429,7 @@ Public Class xtractit
     ''' </summary>
     Sub ReadDocument()
         Dim fileLocation As String = IO.Path.Combine(IO.Path.GetTempPath(), "print.txt")
-        dsktpTextBox.SaveFile(fileLocation.ToString, RichTextBoxStreamType.PlainText)
+        dsktpTextBox.SaveFile(fileLocation, RichTextBoxStreamType.PlainText)
         PrintDocument1.DocumentName = "print.txt"
         Using streamToPrint As New IO.FileStream(fileLocation, IO.FileMode.Open)
 
@@ -522,17 +503,7 @@ Public Class xtractit
 
     Private Sub CloseToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem1.Click
 
-        Dim message As String, caption As String
-        Dim myStyle As MsgBoxStyle
-        Dim response As MsgBoxResult
-
-        message = "Close web page importer?"
-        caption = "Close Now?"
-
-        myStyle = MsgBoxStyle.YesNo
-
-        response = MsgBox(message, myStyle, caption)
-        If response = MsgBoxResult.Yes Then
+        If MsgBox("Close web page importer?", MsgBoxStyle.YesNo, "Close Now?") = MsgBoxResult.Yes Then
             Me.Close()
 
         End If
@@ -578,7 +549,7 @@ Public Class xtractit
             Try
                 Clipboard.SetText((dsktpTextBox.SelectedText))
             Catch ex As Exception
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
             End Try
 
         End If
@@ -617,8 +588,8 @@ Public Class xtractit
         Else
             If dsktpTextBox.Visible = True Then
 
-                Dim betaField As New hidprntng
-                betaField.Show(Me)
+                Dim print As New hidprntng
+                print.Show(Me)
 
             End If
 
@@ -689,7 +660,7 @@ Public Class xtractit
     Private Sub RepeatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepeatToolStripMenuItem.Click
         Dim p As Process
         For Each p In Process.GetProcesses
-            If p.ProcessName = "Repeater".ToString Then
+            If p.ProcessName = "Repeater" Then
 
                 MsgBox("Close repeat box to stop repeating", MsgBoxStyle.Information)
 
@@ -736,14 +707,10 @@ Public Class xtractit
 
             Dim SpVoice As New SpeechLib.SpVoice()
             Dim voice As SpeechLib.SpObjectToken
-            Dim voicereal, voiceabr As String
 
             For Each voice In SpVoice.GetVoices
 
-                voiceabr = voice.GetDescription.ToString
-                voicereal = VoicesComboBox.SelectedItem.ToString
-
-                If VoicesComboBox.SelectedItem.ToString.Contains(voiceabr.ToString) Then
+                If VoicesComboBox.SelectedItem.ToString.Contains(voice.GetDescription) Then
 
                     Dim FILE As New SpeechLib.SpFileStream
                     FILE.Open("C:\Program Files\Clip Reader\Bookmarks\Page.wav", SpeechLib.SpeechStreamFileMode.SSFMCreateForWrite, False)
@@ -751,12 +718,10 @@ Public Class xtractit
                     SpVoice.AudioOutputStream = FILE
                     SpVoice.Voice = voice
 
-                    Dim myRate As Integer
-                    myRate = TrackBar1.Value - 5
-                    SpVoice.Rate = myRate
+                    SpVoice.Rate = TrackBar1.Value - 5
                     ' SVSFDefault is synchronous, so the file holds the whole speech before Close,
                     ' and WaitUntilDone then returns at once.
-                    SpVoice.Speak(Clipboard.GetText.ToString, SpeechLib.SpeechVoiceSpeakFlags.SVSFDefault)
+                    SpVoice.Speak(Clipboard.GetText, SpeechLib.SpeechVoiceSpeakFlags.SVSFDefault)
                     SpVoice.WaitUntilDone(1)
                     FILE.Close()
                     FILE = Nothing
@@ -766,7 +731,7 @@ Public Class xtractit
             Next
 
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
             Exit Sub
         End Try
@@ -786,7 +751,7 @@ Public Class xtractit
                 MsgBox("File saved to folder.")
             End If
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
         End Try
 
@@ -798,11 +763,11 @@ Public Class xtractit
     ''' </summary>
     Private Sub plybktxtMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles plybktxtMenuItem.Click
 
-        Dim noFiles As Array
+        Dim textFiles As Array
 
-        noFiles = System.IO.Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.txt")
+        textFiles = System.IO.Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.txt")
 
-        If noFiles.Length = 0 Then
+        If textFiles.Length = 0 Then
             MsgBox("No text files saved yet.", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -831,11 +796,11 @@ Public Class xtractit
 
     Private Sub WavFileMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WavFileMenuItem.Click
 
-        Dim noFiles As Array
+        Dim soundFiles As Array
 
-        noFiles = System.IO.Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.wav")
+        soundFiles = System.IO.Directory.GetFiles("C:\Program Files\Clip Reader\Files", "*.wav")
 
-        If noFiles.Length = 0 Then
+        If soundFiles.Length = 0 Then
             MsgBox("No text files saved yet.", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -870,26 +835,24 @@ Public Class xtractit
     ''' </summary>
     Private Sub SavAsMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SavAsMenuItem.Click
 
-        Dim dortero As String
+        Dim clipboardText As String
 
-        dortero = Clipboard.GetText
+        clipboardText = Clipboard.GetText
 
         Try
             Dim mysave As New SaveFileDialog
             mysave.InitialDirectory = "C:\Program Files\Clip Reader\Files"
             mysave.Filter = "Text files(*.txt)|*.txt"
             If mysave.ShowDialog = DialogResult.OK Then
-                Dim path As String = System.IO.Path.GetDirectoryName(mysave.FileName)
-                Dim filename As String = System.IO.Path.GetFileName(mysave.FileName)
                 Dim outwrite As System.IO.StreamWriter
 
                 outwrite = New System.IO.StreamWriter(mysave.FileName)
-                outwrite.Write(dortero)
+                outwrite.Write(clipboardText)
                 outwrite.Close()
 
             End If
         Catch ex As Exception
-            MsgBox(Err.Description.ToString)
+            MsgBox(Err.Description)
             Err.Clear()
         End Try
 
@@ -934,28 +897,22 @@ Public Class xtractit
         Else
 
             Dim SpVoice As New SpeechLib.SpVoice()
-            Dim myRate As Integer
             ' TrackBar1 uses the default 0 to 10 range and starts at 5, so the rate runs from -5
             ' to +5. For example, value 8 gives rate 3, and the start value gives rate 0.
-            myRate = TrackBar1.Value - 5
-            SpVoice.Rate = myRate
+            SpVoice.Rate = TrackBar1.Value - 5
             Dim voice As SpeechLib.SpObjectToken
-            Dim voicereal, voiceabr As String
 
             For Each voice In SpVoice.GetVoices
-
-                voiceabr = voice.GetDescription.ToString
-                voicereal = VoicesComboBox.SelectedItem.ToString
 
                 ' Combo items are voice descriptions, so this picks the voice whose description is
                 ' contained in the selected item. The loop goes on after a match, and every voice
                 ' that matches speaks.
-                If VoicesComboBox.SelectedItem.ToString.Contains(voiceabr).ToString = True Then
+                If VoicesComboBox.SelectedItem.ToString.Contains(voice.GetDescription) Then
 
                     SpVoice.Voice = voice
                     ' Without SVSFlagsAsync, Speak returns only after the text has been spoken, so
                     ' the form waits for it.
-                    SpVoice.Speak(voicebox.Text.ToString, SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+                    SpVoice.Speak(voicebox.Text, SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
 
                 End If
             Next
@@ -978,14 +935,11 @@ Public Class xtractit
 
         Dim SpVoice As New SpeechLib.SpVoice()
         Dim voice As SpeechLib.SpObjectToken
-        Dim voicereal, voiceabr, filespeak As String
+        Dim filespeak As String
 
         For Each voice In SpVoice.GetVoices
 
-            voiceabr = voice.GetDescription.ToString
-            voicereal = VoicesComboBox.SelectedItem.ToString
-
-            If VoicesComboBox.SelectedItem.ToString.Contains(voiceabr.ToString) Then
+            If VoicesComboBox.SelectedItem.ToString.Contains(voice.GetDescription) Then
 
                 Dim FILE As New SpeechLib.SpFileStream
                 FILE.Open("C:\Program Files\Clip Reader\Bookmarks\extract.wav", SpeechLib.SpeechStreamFileMode.SSFMCreateForWrite, False)
@@ -993,10 +947,8 @@ Public Class xtractit
                 SpVoice.AudioOutputStream = FILE
                 SpVoice.Voice = voice
 
-                Dim myRate As Integer
-                myRate = TrackBar1.Value - 5
-                SpVoice.Rate = myRate
-                SpVoice.Speak(voicebox.Text.ToString, SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+                SpVoice.Rate = TrackBar1.Value - 5
+                SpVoice.Speak(voicebox.Text, SpeechLib.SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
                 SpVoice.WaitUntilDone(1)
                 FILE.Close()
                 FILE = Nothing
@@ -1015,9 +967,9 @@ Public Class xtractit
         End If
 
 
-        If System.IO.File.Exists(filespeak.ToString) Then
+        If System.IO.File.Exists(filespeak) Then
 
-            Dim myProcess As Process = Process.Start(filespeak)
+            Process.Start(filespeak)
             Exit Sub
 
         End If
@@ -1026,14 +978,7 @@ Public Class xtractit
 
     Private Sub readTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles readTimer.Tick
 
-        Dim readthingo As String
-        Dim readthingi As Integer
-        Dim readthinging As Integer
-
-        readthingo = readtxtTime.Text
-        readthingi = CInt(readthingo)
-        readthinging = readthingi + 1
-        readtxtTime.Text = readthinging
+        readtxtTime.Text = CInt(readtxtTime.Text) + 1
 
 
     End Sub
@@ -1051,15 +996,12 @@ Public Class xtractit
             Exit Sub
         End If
 
-        If readtxtTime.Text = "0".ToString Then
+        If readtxtTime.Text = "0" Then
             Exit Sub
         Else
 
-            Dim readthingo2 As String
-            readthingo2 = readtxtTime.Text.ToString
-            Dim readthingi As Integer
-            readthingi = CInt(readthingo2)
-            Select Case readthingi
+            Dim tick As Integer = CInt(readtxtTime.Text)
+            Select Case tick
 
                 Case Is = 1
 
@@ -1067,24 +1009,21 @@ Public Class xtractit
 
                 Case Is >= 2
 
-                    Dim clpbrdtxt As String
-                    clpbrdtxt = Clipboard.GetText
-
-                    clpbrdtxt = Clipboard.GetText
+                    Dim clpbrdtxt As String = Clipboard.GetText
 
                     ' TextBox1 holds the last text seen. Updating it before voicebox keeps the
                     ' same clipboard text from being spoken twice.
-                    If TextBox1.Text.ToString <> clpbrdtxt.ToString Then
+                    If TextBox1.Text <> clpbrdtxt Then
 
-                        TextBox1.Text = clpbrdtxt.ToString
-                        voicebox.Text = clpbrdtxt.ToString
+                        TextBox1.Text = clpbrdtxt
+                        voicebox.Text = clpbrdtxt
 
                     Else
 
                     End If
 
-                    If readthingi >= 3 Then
-                        readtxtTime.Text = "1".ToString
+                    If tick >= 3 Then
+                        readtxtTime.Text = "1"
                     End If
 
 
