@@ -2247,40 +2247,40 @@ Public Class ebookreader
             strfname = booklocTextBox.Text
             Dim strlen As Integer
             Dim slshPos As Integer
-            Dim take As String
+            Dim bookfile As String
             Dim lenpg As Integer
-            Dim takepges As String
+            Dim bookmarkstem As String
             strlen = Len(strfname)
             ' InStrRev returns 0 when the path has no backslash or slash, and then the whole path
             ' is used as the name.
             slshPos = Math.Max(InStrRev(strfname, "\"), InStrRev(strfname, "/")) 'Find position of last slash
             slshPos = strlen - slshPos
-            take = Microsoft.VisualBasic.Strings.Right(strfname, slshPos)
-            lenpg = Len(take)
-            ' Example: for "C:\Books\Moby.txt" (17 characters) the last slash is at 9, and take is
-            ' the right 8 characters, "Moby.txt". Dropping 3 leaves "Moby.", so the bookmark
-            ' becomes Bookmarks\Moby.log.
+            bookfile = Microsoft.VisualBasic.Strings.Right(strfname, slshPos)
+            lenpg = Len(bookfile)
+            ' Example: for "C:\Books\Moby.txt" (17 characters) the last slash is at 9, and
+            ' bookfile is the right 8 characters, "Moby.txt". Dropping 3 leaves "Moby.", so the
+            ' bookmark becomes Bookmarks\Moby.log.
             lenpg = lenpg - 3
 
 
-            takepges = Microsoft.VisualBasic.Strings.Left(take, lenpg)
+            bookmarkstem = Microsoft.VisualBasic.Strings.Left(bookfile, lenpg)
             ' Overwrites an existing bookmark for the same book name. A missing Bookmarks folder
             ' ends in the Catch below.
             Dim varbookwrite As New StreamWriter("C:\Program Files\Clip Reader\Bookmarks\" _
-                                     + takepges + "log")
+                                     + bookmarkstem + "log")
 
             varbookwrite.Write(strfname + vbCrLf)
             varbookwrite.Write(PgeStpComboBox.Text)
 
             varbookwrite.Close()
             Dim lenback As Integer
-            Dim takeback As String
-            lenback = Len(take)
+            Dim bookname As String
+            lenback = Len(bookfile)
             ' Dropping 4 removes ".txt" for the message, so "Moby.txt" shows as "Moby".
             lenback = lenback - 4
-            takeback = Microsoft.VisualBasic.Strings.Left(take, lenback)
+            bookname = Microsoft.VisualBasic.Strings.Left(bookfile, lenback)
 
-            MsgBox("Bookmark saved for: " & takeback, , Nothing)
+            MsgBox("Bookmark saved for: " & bookname, , Nothing)
         Catch ex As Exception
             MsgBox(ex.Message, , Nothing)
 
