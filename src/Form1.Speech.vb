@@ -137,7 +137,7 @@ Partial Public Class Form1
             End If
 
             Dim voice As SpVoice
-            Dim computer_processes() As Process = Process.GetProcesses
+            Dim computer_processes() As Process = Process.GetProcessesByName("Repeater")
             voice = New SpVoice
             ' The slider value minus 5 becomes the SAPI rate, so 5 reads at normal speed (0), 8
             ' gives +3 and 2 gives -3.

@@ -304,7 +304,7 @@ Partial Public Class Form1
 
     Private Sub RepeatMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim ps As Process() = Process.GetProcesses()
+        Dim ps As Process() = Process.GetProcessesByName("Repeater")
         For Each p As Process In ps
             If p.ProcessName = "Repeater" Then
                 MsgBox("Close repeat box to stop repeating", MsgBoxStyle.Information)
@@ -365,7 +365,7 @@ Partial Public Class Form1
         End If
         If timevalue = 900 Then 'begin counting from here
 
-            Dim ps As Process() = Process.GetProcesses()
+            Dim ps As Process() = Process.GetProcessesByName("Repeater")
             For Each p As Process In ps
                 If p.ProcessName = "Repeater".ToString Then
                     p.Kill()
@@ -567,7 +567,7 @@ errorhandler:
     End Sub
 
     Sub stoprepeating()
-        Dim ps As Process() = Process.GetProcesses()
+        Dim ps As Process() = Process.GetProcessesByName("Repeater")
         For Each p As Process In ps
             If p.ProcessName = "Repeater" Then
                 p.Kill()
@@ -676,7 +676,7 @@ errorhandler:
     End Sub
 
     Private Sub RepeatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepeatToolStripMenuItem.Click
-        Dim ps As Process() = Process.GetProcesses()
+        Dim ps As Process() = Process.GetProcessesByName("Repeater")
         For Each p As Process In ps
             If p.ProcessName = "Repeater" Then
                 MsgBox("Close repeat box to stop repeating", MsgBoxStyle.Information)

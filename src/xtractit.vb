@@ -659,7 +659,7 @@ Public Class xtractit
     ''' </summary>
     Private Sub RepeatToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepeatToolStripMenuItem.Click
         Dim p As Process
-        For Each p In Process.GetProcesses
+        For Each p In Process.GetProcessesByName("Repeater")
             If p.ProcessName = "Repeater" Then
 
                 MsgBox("Close repeat box to stop repeating", MsgBoxStyle.Information)

@@ -19,6 +19,11 @@ Public Class ClipboardTests
         Dim shown = Ui.WaitFor(Function() SpokenCount(notice) > before AndAlso Ui.HasMessage("full program access to Clip Reader!"), 20)
         Assert.Contains(shown, Function(m) m.StartsWith("Clip Reader Message: You haven't yet registered online."))
         Assert.Equal(0, SpokenCount(New String("a"c, 501)))
+        ' The poll that found the passage goes on once the message is answered, and at 3 it takes
+        ' the clipboard as its new baseline: the next copy waits for the poll's next tick.
+        Dim counter As String = Ui.Get(Function() f.readtxtTime.Text)
+        Ui.WaitFor(Function() f.readtxtTime.Text <> counter, 5)
+        Ui.WaitFor(Function() f.readtxtTime.Text = "2", 5)
     End Sub
 
     <Fact>

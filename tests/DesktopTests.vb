@@ -95,12 +95,15 @@ Public Class DesktopTests
         Assert.Equal({"Clip Reader: Close repeat box to stop repeating"}, Ui.Act(Sub() f.RepeatToolStripMenuItem.PerformClick()))
         Ui.Act(Sub() Clipboard.SetText("Say it again"))
         ' The program reads again and again without pumping its window, so only files are watched
-        ' until the box is closed.
+        ' until the box is closed. Meanwhile short processes start and end one after another.
+        Dim others As Process = Process.Start("/bin/sh", "-c ""for i in $(seq 200); do sleep 0.02; done""")
         Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
         Do Until SpokenCount("Say it again") >= 3 OrElse DateTime.Now > deadline
             Threading.Thread.Sleep(100)
         Loop
+        others.WaitForExit()
         CloseRepeatBox()
+        Assert.False(Ui.HasMessage("has exited"), String.Join(" | ", Ui.Messages))
         Assert.True(SpokenCount("Say it again") >= 3)
         Threading.Thread.Sleep(2000)
         Dim after As Integer = SpokenCount("Say it again")

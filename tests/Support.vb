@@ -63,8 +63,8 @@ Public Module Support
     End Function
 
     ''' <summary>
-    ''' Closes the repeat box if it is open and waits until Repeater.exe has ended too, since Mono's
-    ''' ProcessName throws for a process that ends while the program walks the process list.
+    ''' Closes the repeat box if it is open and waits until Repeater.exe has ended too, so that the
+    ''' next test starts with no repeat box.
     ''' </summary>
     Public Sub CloseRepeatBox()
         For Each box As Process In Process.GetProcessesByName("Repeater")
