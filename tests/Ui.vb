@@ -100,7 +100,16 @@ Public Module Ui
                     main.Invoke(Sub() Answer(dialog, reply))
                 End If
             Next
-            If done() Then Return
+            If done() Then
+                ' An answered dialog may still be closing. Once hidden it is forgotten, so that a
+                ' dialog shown again (a color or file dialog is the same form each time) is answered.
+                Dim closing As DateTime = DateTime.Now.AddSeconds(5)
+                Do While DateTime.Now < closing AndAlso CBool(main.Invoke(Function() answered.Any(Function(d) d.Visible)))
+                    Thread.Sleep(50)
+                Loop
+                main.Invoke(Sub() answered.RemoveWhere(Function(d) Not d.Visible))
+                Return
+            End If
             If DateTime.Now > deadline Then Throw New TimeoutException("Gave up waiting; messages: " & String.Join(" | ", Messages))
             Thread.Sleep(50)
         Loop
